@@ -238,12 +238,19 @@ Public Class ButtonSpecAny
         End Set
     End Property
 
-    ' An image-less spec shows a glyph for its Type.
+    ' An image-less spec shows a glyph for its Type, drawn as an image (a small button's text area is too low for it).
     Private Sub ShowFace()
-        Button.Image = _Image
-        Button.Text = If(_Image IsNot Nothing, "", If(_Type = PaletteButtonSpecStyle.FormMin, "_",
-            If(_Type = PaletteButtonSpecStyle.Close, ChrW(215), If(_Type = PaletteButtonSpecStyle.Previous, "<",
-            If(_Type = PaletteButtonSpecStyle.Next, ">", "")))))
+        Dim glyph = If(_Type = PaletteButtonSpecStyle.FormMin, "_", If(_Type = PaletteButtonSpecStyle.Close, ChrW(215),
+            If(_Type = PaletteButtonSpecStyle.Previous, "<", If(_Type = PaletteButtonSpecStyle.Next, ">", ""))))
+        Dim face = _Image
+        If face Is Nothing AndAlso glyph <> "" Then
+            face = New Bitmap(16, 16)
+            Using g = Graphics.FromImage(face)
+                TextRenderer.DrawText(g, glyph, Button.Font, New Rectangle(0, 0, 16, 16), Color.Black,
+                    TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End Using
+        End If
+        Button.Image = face
     End Sub
 End Class
 
@@ -322,6 +329,13 @@ Public Class KryptonGroup
 
     Public ReadOnly Property Panel As New System.Windows.Forms.Panel With {.Dock = DockStyle.Fill}
     Public ReadOnly Property StateCommon As New PaletteState
+
+    ''' <summary>The inner panel takes the new size at once, even while layout is suspended, so the
+    ''' designers' anchored children measure their distances against the real size.</summary>
+    Protected Overrides Sub OnSizeChanged(e As EventArgs)
+        Panel.Size = ClientSize
+        MyBase.OnSizeChanged(e)
+    End Sub
 
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
     End Sub
@@ -436,6 +450,12 @@ Public Class KryptonTextBox
     Public ReadOnly Property StateCommon As New PaletteState
     Public ReadOnly Property StateDisabled As New PaletteState
     Public Property AllowButtonSpecToolTips As Boolean
+
+    ' A TextBox cannot indent its text past a near-edge button, so such a box centers its text.
+    Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+        MyBase.OnLayout(e)
+        If Controls.OfType(Of Button)().Any(Function(b) b.Dock = DockStyle.Left) Then TextAlign = HorizontalAlignment.Center
+    End Sub
 End Class
 
 Public Class KryptonComboBox
