@@ -31,29 +31,33 @@ Partial Class CamcopAboutForm
         '
         'PB_Camcop
         '
+        Me.PB_Camcop.Dock = System.Windows.Forms.DockStyle.Left
         Me.PB_Camcop.Image = My.Resources.Resources.Img_Camcop
-        Me.PB_Camcop.Location = New System.Drawing.Point(12, 12)
+        Me.PB_Camcop.Location = New System.Drawing.Point(0, 0)
+        Me.PB_Camcop.Margin = New System.Windows.Forms.Padding(0)
         Me.PB_Camcop.Name = "PB_Camcop"
-        Me.PB_Camcop.Size = New System.Drawing.Size(64, 64)
+        Me.PB_Camcop.Size = New System.Drawing.Size(90, 90)
         Me.PB_Camcop.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
         Me.PB_Camcop.TabIndex = 0
         Me.PB_Camcop.TabStop = False
         '
         'KL_Name
         '
+        Me.KL_Name.Dock = System.Windows.Forms.DockStyle.Top
         Me.KL_Name.LabelStyle = ComponentFactory.Krypton.Toolkit.LabelStyle.BoldPanel
-        Me.KL_Name.Location = New System.Drawing.Point(88, 20)
+        Me.KL_Name.Location = New System.Drawing.Point(90, 0)
         Me.KL_Name.Name = "KL_Name"
-        Me.KL_Name.Size = New System.Drawing.Size(55, 20)
+        Me.KL_Name.Size = New System.Drawing.Size(170, 20)
         Me.KL_Name.TabIndex = 1
         Me.KL_Name.Values.Text = "Camcop"
         '
         'KL_Version
         '
+        Me.KL_Version.Dock = System.Windows.Forms.DockStyle.Top
         Me.KL_Version.LabelStyle = ComponentFactory.Krypton.Toolkit.LabelStyle.NormalPanel
-        Me.KL_Version.Location = New System.Drawing.Point(88, 46)
+        Me.KL_Version.Location = New System.Drawing.Point(90, 20)
         Me.KL_Version.Name = "KL_Version"
-        Me.KL_Version.Size = New System.Drawing.Size(50, 20)
+        Me.KL_Version.Size = New System.Drawing.Size(170, 20)
         Me.KL_Version.TabIndex = 2
         Me.KL_Version.Values.Text = "Version"
         '
@@ -73,10 +77,10 @@ Partial Class CamcopAboutForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.SystemColors.InactiveBorder
         Me.ClientSize = New System.Drawing.Size(260, 120)
-        Me.Controls.Add(Me.KB_Close)
         Me.Controls.Add(Me.KL_Version)
         Me.Controls.Add(Me.KL_Name)
         Me.Controls.Add(Me.PB_Camcop)
+        Me.Controls.Add(Me.KB_Close)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -27,4 +27,8 @@ Public Class LocalCameraInfosPanel
             Me.ResumeLayout()
         End Set
     End Property
+
+    Private Sub KTB_CamName_KeyUp(sender As Object, e As KeyEventArgs) Handles KTB_CamName.KeyUp
+        If _Infos IsNot Nothing Then _Infos.CameraName = KTB_CamName.Text
+    End Sub
 End Class
