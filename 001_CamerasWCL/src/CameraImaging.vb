@@ -69,9 +69,7 @@ Public Class CameraImaging
                 ' The path is built inside the Try, so failures in folder creation or naming are
                 ' reported through the not-saved event instead of thrown.
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.User))
-                ' Save(path) takes the encoder from the bitmap, not from the extension in
-                ' fullpath.
-                _CamDevice.CurrentFrame.Save(fullpath)
+                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraUserImageSaved(Me, New CameraUserImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -90,7 +88,7 @@ Public Class CameraImaging
             Try
 
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.Scheduler))
-                _CamDevice.CurrentFrame.Save(fullpath)
+                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraSchedulerImageSaved(Me, New CameraSchedulerImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -109,7 +107,7 @@ Public Class CameraImaging
             Try
 
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.Detector))
-                _CamDevice.CurrentFrame.Save(fullpath)
+                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraDetectorImageSaved(Me, New CameraDetectorImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -137,7 +135,7 @@ Public Class CameraImaging
                 ' The area must lie within the frame. Otherwise Clone throws and the not-saved
                 ' event is raised.
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
-                imgcrop.Save(fullpath)
+                imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraUserImageSaved(Me, New CameraUserImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -158,7 +156,7 @@ Public Class CameraImaging
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageAreaFileId(CameraActorType.Scheduler, area))
                 Dim frame As Bitmap = _CamDevice.CurrentFrame
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
-                imgcrop.Save(fullpath)
+                imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraSchedulerImageSaved(Me, New CameraSchedulerImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -179,7 +177,7 @@ Public Class CameraImaging
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageAreaFileId(CameraActorType.Detector, area))
                 Dim frame As Bitmap = _CamDevice.CurrentFrame
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
-                imgcrop.Save(fullpath)
+                imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 RaiseEvent CameraDetectorImageSaved(Me, New CameraDetectorImageSavedReport(fullpath))
 
             Catch ex As Exception

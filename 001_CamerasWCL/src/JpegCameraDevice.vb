@@ -158,12 +158,13 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
         ' stopping the old session raises no CameraStopped.
         If IsRunning Then
             RaiseEvent CameraRestarting(Me, New CameraRestartingReport)
-            AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
             Try
                 _VideoSource.SignalToStop()
                 ' Blocks the caller until the worker thread ends. AForge's Start does nothing
                 ' on a stream that is still running.
                 _VideoSource.WaitForStop()
+                ' Attached once the old run has ended, so none of its frames passes for the new one.
+                AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
                 _VideoSource.Start()
             Catch ex As Exception
                 ' Resets the stream to the URL held by the infos.
@@ -177,13 +178,14 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Public Sub Restart(ByVal framesize As Size) Implements ICameraDevice.Restart
         If IsRunning Then
             RaiseEvent CameraRestarting(Me, New CameraRestartingReport)
-            AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
             Dim currenturl As String = _VideoSource.Source
             Try
                 Dim newurl As String = WebCamerasUtilities.WebCamUrlWithResolution(currenturl, framesize.Width, framesize.Height)
                 _CameraInfos.SetURL(newurl)
                 _VideoSource.SignalToStop()
                 _VideoSource.WaitForStop()
+                ' Attached once the old run has ended, so none of its frames passes for the new one.
+                AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
                 _VideoSource.Start()
             Catch ex As Exception
                 _CameraInfos.SetURL(currenturl)
@@ -257,6 +259,9 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Private Sub CatchError(ByVal sender As Object, ByVal e As VideoSourceErrorEventArgs) Handles _VideoSource.VideoSourceError
         _IsRunning = False
         StopTimer()
+        ' Detaches the one-shot handler of a start that failed before its first frame.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         RaiseEvent CameraAborted(Me, New CameraAbortedReport(New Exception(e.Description)))
     End Sub
 

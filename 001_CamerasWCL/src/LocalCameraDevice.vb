@@ -140,10 +140,11 @@ Public Class LocalCameraDevice
     Public Sub Restart() Implements ICameraDevice.Restart
         If IsRunning Then
             RaiseEvent CameraRestarting(Me, New CameraRestartingReport)
-            AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
             Try
                 _VideoSource.SignalToStop()
                 _VideoSource.WaitForStop()
+                ' Attached once the old run has ended, so none of its frames passes for the new one.
+                AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
                 _VideoSource.Start()
             Catch ex As Exception
                 RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
@@ -220,6 +221,9 @@ Public Class LocalCameraDevice
     Private Sub CatchError(sender As Object, e As VideoSourceErrorEventArgs) Handles _VideoSource.VideoSourceError
         _IsRunning = False
         StopTimer()
+        ' Detaches the one-shot handler of a start that failed before its first frame.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         RaiseEvent CameraAborted(Me, New CameraAbortedReport(New Exception(e.Description)))
     End Sub
 

@@ -251,12 +251,13 @@ Public Class MjpegCameraDevice
             ' The restart handler is used instead of CatchFirstFrame so listeners get
             ' CameraRestarted. CatchLastFrame is not attached, so stopping here raises no
             ' CameraStopped, and IsRunning stays True with the timer still going.
-            AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
             Try
                 _VideoSource.SignalToStop()
                 ' Blocks until the stream's worker thread ends, so the Start below begins a
                 ' new connection rather than finding the old one still running.
                 _VideoSource.WaitForStop()
+                ' Attached once the old run has ended, so none of its frames passes for the new one.
+                AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
                 _VideoSource.Start()
             Catch ex As Exception
                 ' On failure the stream Source is reset to DeviceId, the URL last passed to
@@ -276,7 +277,6 @@ Public Class MjpegCameraDevice
         Implements ICameraDevice.Restart
         If IsRunning Then
             RaiseEvent CameraRestarting(Me, New CameraRestartingReport)
-            AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
             Dim currentvideourl = _VideoSource.Source
             Dim resolutionvideourl As String
             Try
@@ -287,6 +287,8 @@ Public Class MjpegCameraDevice
                 _CameraInfos.SetURL(resolutionvideourl)
                 _VideoSource.SignalToStop()
                 _VideoSource.WaitForStop()
+                ' Attached once the old run has ended, so none of its frames passes for the new one.
+                AddHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
                 _VideoSource.Start()
             Catch ex As Exception
                 _CameraInfos.SetURL(currentvideourl)
@@ -404,6 +406,9 @@ Public Class MjpegCameraDevice
         ' CameraAborted with the source's description.
         _IsRunning = False
         StopTimer()
+        ' Detaches the one-shot handler of a start that failed before its first frame.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         RaiseEvent CameraAborted(Me, New CameraAbortedReport(New Exception(e.Description)))
     End Sub
 #End Region
