@@ -385,12 +385,12 @@ Public Class CameraWatching : Implements IDisposable
                 ' level of 0.1 or below raises Disappeared.
                 If (motionvalue > Me._MotionWatchAmount AndAlso Not Me._MotionDetected) Then
                     Me._MotionDetected = True
-                    RaiseEvent CameraWatchingMotionAppeared(Me, Nothing)
+                    RaiseEvent CameraWatchingMotionAppeared(Me, New CameraWatchingMotionAppearedReport())
 
                 ElseIf (motionvalue <= Me._MotionWatchAmount AndAlso Me._MotionDetected) Then
 
                     Me._MotionDetected = False
-                    RaiseEvent CameraWatchingMotionDisappeared(Me, Nothing)
+                    RaiseEvent CameraWatchingMotionDisappeared(Me, New CameraWatchingMotionDisappearedReport())
 
                 End If
             End If
