@@ -98,7 +98,6 @@ Namespace Video.DirectShow
                         g.FillEllipse(mark, (n * 8) Mod Math.Max(1, size.Width - d), (size.Height - d) \ 2, d, d)
                         g.DrawString(name & "  " & Date.Now.ToString("HH:mm:ss.f"), font, Brushes.White, 4, 4)
                     End Using
-                    AddBytes(CLng(size.Width) * size.Height * 3)
                     OnNewFrame(frame)
                     n += 1
                 Loop Until WaitForStopRequest(100)

@@ -25,7 +25,8 @@ Namespace Video
 
         Public Property Source As String Implements IVideoSource.Source
 
-        ''' <summary>Bytes counted since the last read; reading resets the count.</summary>
+        ''' <summary>Decoded bytes (width x height x 3 a frame) since the last read; reading resets the
+        ''' count. The devices divide it by the frame's surface x 3 to get the frame rate.</summary>
         Public ReadOnly Property BytesReceived As Long Implements IVideoSource.BytesReceived
             Get
                 Return Interlocked.Exchange(_Bytes, 0)
@@ -72,12 +73,9 @@ Namespace Video
         ''' <summary>Produces frames until StopRequested; throws on any failure.</summary>
         Protected MustOverride Sub Run()
 
-        Protected Sub AddBytes(count As Long)
-            Interlocked.Add(_Bytes, count)
-        End Sub
-
-        ''' <summary>Raises NewFrame with the frame, then disposes it.</summary>
+        ''' <summary>Counts the frame, raises NewFrame with it, then disposes it.</summary>
         Protected Sub OnNewFrame(frame As Bitmap)
+            Interlocked.Add(_Bytes, CLng(frame.Width) * frame.Height * 3)
             Try
                 RaiseEvent NewFrame(Me, New NewFrameEventArgs(frame))
             Finally
@@ -220,7 +218,6 @@ Namespace Video
                         Throw New EndOfStreamException("The camera closed the stream.")
                     End If
                     len += n
-                    AddBytes(n)
                 Loop
             End Using
         End Sub
@@ -267,7 +264,6 @@ Namespace Video
                     stream.CopyTo(ms)
                     data = ms.ToArray()
                 End Using
-                AddBytes(data.Length)
                 If StopRequested Then Exit Do
                 OnNewFrame(DecodeJpeg(data, 0, data.Length))
             Loop

@@ -70,7 +70,9 @@ Friend Module DeviceRun
         Assert.Contains(firstSize.FrameSizeString(), log.WaitFor("Started"))
         Assert.True(cam.Device.IsRunning)
         Assert.Equal(firstSize, cam.Device.CurrentFrameSize)
-        Assert.True(CDbl(log.WaitFor("Second", 3000)) > 0)
+        log.WaitFor("Second", 3000)
+        Thread.Sleep(1100) ' a whole second of frames: every source sends several
+        Assert.True(cam.Device.FPS > 2, cam.Device.FPS.ToString())
 
         cam.Device.Restart(asked)
         Assert.Contains(got.FrameSizeString(), log.WaitFor("Restarted"))
