@@ -311,10 +311,14 @@ Public Class KryptonForm
         MyBase.SetClientSizeCore(x, y + If(_Caption Is Nothing, 0, _Caption.Height))
     End Sub
 
-    ' Keep the caption last in z-order so it is docked before (outside of) the designer's controls.
+    ' Keep the caption last in z-order so it is docked before (outside of) the designer's controls;
+    ' controls placed by location move below it, as the real caption is outside the client area.
     Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
         MyBase.OnControlAdded(e)
-        If e.Control IsNot _Caption Then _Caption?.SendToBack()
+        If e.Control IsNot _Caption AndAlso _Caption IsNot Nothing Then
+            _Caption.SendToBack()
+            If e.Control.Dock = DockStyle.None Then e.Control.Top += _Caption.Height
+        End If
     End Sub
 End Class
 
@@ -325,6 +329,29 @@ Public Class KryptonGroup
 
     Public Sub New()
         Controls.Add(Panel)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            AddHandler Panel.ControlAdded, Sub(s, e) If TypeOf e.Control Is ToolStrip Then AddHandler e.Control.Layout, AddressOf StackRightItems
+        End If
+    End Sub
+
+    ''' <summary>Mono lays every right-aligned item of a vertical tool strip at the same bottom place:
+    ''' they are moved, last first, to the end of the strip and pushed to its bottom, as Windows
+    ''' stacks them.</summary>
+    Private Shared Sub StackRightItems(sender As Object, e As LayoutEventArgs)
+        Dim ts As ToolStrip = DirectCast(sender, ToolStrip)
+        If ts.Items.Count = 0 Then Return
+        RemoveHandler ts.Layout, AddressOf StackRightItems
+        If ts.LayoutStyle <> ToolStripLayoutStyle.VerticalStackWithOverflow Then Return
+        Dim right As List(Of ToolStripItem) = ts.Items.Cast(Of ToolStripItem).Where(Function(i) i.Alignment = ToolStripItemAlignment.Right).Reverse().ToList()
+        If right.Count = 0 Then Return
+        Dim used As Integer = ts.Items.Cast(Of ToolStripItem).Sum(Function(i) i.Height + i.Margin.Vertical)
+        For Each item As ToolStripItem In right
+            ts.Items.Remove(item)
+            item.Alignment = ToolStripItemAlignment.Left
+            ts.Items.Add(item)
+        Next
+        Dim m As Padding = right(0).Margin
+        right(0).Margin = New Padding(m.Left, m.Top + ts.DisplayRectangle.Height - used, m.Right, m.Bottom)
     End Sub
 
     Public ReadOnly Property Panel As New System.Windows.Forms.Panel With {.Dock = DockStyle.Fill}
