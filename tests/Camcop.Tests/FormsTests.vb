@@ -152,8 +152,8 @@ Public Class FormsPagesTests
             Assert.False(imaging.Enabled OrElse user.Enabled OrElse scheduler.Enabled OrElse start.Enabled)
 
             rig.Cam.Device.Start()
-            Assert.True(FormsRig.Pump(Function() rig.Cam.Device.IsRunning, 10000))
-            Assert.True(imaging.Enabled AndAlso user.Enabled AndAlso scheduler.Enabled)
+            ' The pages follow CameraStarted, raised on the device's thread after IsRunning.
+            Assert.True(FormsRig.Pump(Function() imaging.Enabled AndAlso user.Enabled AndAlso scheduler.Enabled, 10000))
 
             ' A period, a length or a clip time of 00:00:00 becomes 00:00:01.
             For Each picker In {FormsRig.Part(Of DateTimePicker)(imaging, "DTP_Period"), FormsRig.Part(Of DateTimePicker)(user, "DTP_Duration"),
