@@ -163,6 +163,7 @@ Public Class VideoRecorder
             Catch ex As Exception
                 ' Failures are reported only through LastError and RecordingNotStarted.
                 _LastError = ex
+                _IsRecording = False
                 RaiseEvent RecordingNotStarted(Me, Nothing)
             End Try
         End If
@@ -297,6 +298,9 @@ Public Class VideoRecorder
                 ' Освободить управляемые ресурсы, вызванные другим кодом.
                 If _IsRecording Then
                     [Stop]()
+                    ' The worker's completion still closes the file and releases the writer and the worker.
+                    Me.disposedValue = True
+                    Return
                 End If
 
                 If _BackWorker IsNot Nothing Then
