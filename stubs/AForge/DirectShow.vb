@@ -84,7 +84,7 @@ Namespace Video.DirectShow
             End Get
         End Property
 
-        Protected Overrides Sub Run()
+        Protected Overrides Function Run() As ReasonToFinishPlaying
             Dim size As Size = FrameSize
             Dim name As String = New FilterInfo(Source).Name
             Dim n As Integer = 0
@@ -102,7 +102,8 @@ Namespace Video.DirectShow
                     n += 1
                 Loop Until WaitForStopRequest(100)
             End Using
-        End Sub
+            Return ReasonToFinishPlaying.StoppedByUser
+        End Function
     End Class
 
 End Namespace

@@ -243,89 +243,31 @@ Namespace Video.VFW
 
     End Class
 
-    ''' <summary>Plays an AVI file as a video source: frames raised in order at the file's frame rate.</summary>
+    ''' <summary>Plays an AVI file as a video source: frames raised in order at the file's frame rate,
+    ''' then PlayingFinished(EndOfStreamReached); the file is closed before PlayingFinished.</summary>
     Public Class AVIFileVideoSource
-        Implements IVideoSource
-
-        Private _Thread As Thread
-        Private _StopEvent As ManualResetEvent
-        Private _Bytes As Long
+        Inherits ThreadedVideoSource
 
         Public Sub New(fileName As String)
             Source = fileName
         End Sub
 
-        Public Event NewFrame As NewFrameEventHandler Implements IVideoSource.NewFrame
-        Public Event VideoSourceError As VideoSourceErrorEventHandler Implements IVideoSource.VideoSourceError
-        Public Event PlayingFinished As PlayingFinishedEventHandler Implements IVideoSource.PlayingFinished
-
-        ''' <summary>The AVI file name.</summary>
-        Public Property Source As String Implements IVideoSource.Source
-
-        ''' <summary>Width x height x 3 per frame played since the last read; reading resets it.</summary>
-        Public ReadOnly Property BytesReceived As Long Implements IVideoSource.BytesReceived
-            Get
-                Return Interlocked.Exchange(_Bytes, 0)
-            End Get
-        End Property
-
-        Public ReadOnly Property IsRunning As Boolean Implements IVideoSource.IsRunning
-            Get
-                Dim t As Thread = _Thread
-                Return t IsNot Nothing AndAlso t.IsAlive
-            End Get
-        End Property
-
-        Public Sub Start() Implements IVideoSource.Start
-            If IsRunning Then Return
-            If String.IsNullOrEmpty(Source) Then Throw New ArgumentException("No AVI file name given.")
-            Dim fileName As String = Source, stopEvent As New ManualResetEvent(False)
-            _StopEvent = stopEvent
-            _Thread = New Thread(Sub() Play(fileName, stopEvent)) With {.IsBackground = True, .Name = "AVIFileVideoSource"}
-            _Thread.Start()
-        End Sub
-
-        Public Sub SignalToStop() Implements IVideoSource.SignalToStop
-            Dim e As ManualResetEvent = _StopEvent
-            If e IsNot Nothing Then e.Set()
-        End Sub
-
-        Public Sub WaitForStop() Implements IVideoSource.WaitForStop
-            Dim t As Thread = _Thread
-            If t IsNot Nothing AndAlso t IsNot Thread.CurrentThread Then t.Join()
-        End Sub
-
-        Private Sub Play(fileName As String, stopEvent As ManualResetEvent)
-            Dim reason As ReasonToFinishPlaying
-            Try
-                Using reader As New AVIReader
-                    reader.Open(fileName)
-                    Dim interval As Double = If(reader.FrameRate > 0, 1000 / reader.FrameRate, 40)
-                    Dim clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
-                    Dim n As Integer = 0
-                    Do
-                        ' Frame n is due n intervals after the start; the last one stays its interval too.
-                        If stopEvent.WaitOne(CInt(Math.Max(0, n * interval - clock.ElapsedMilliseconds))) Then
-                            reason = ReasonToFinishPlaying.StoppedByUser
-                            Exit Do
-                        End If
-                        Using frame As Bitmap = reader.GetNextFrame()
-                            If frame Is Nothing Then
-                                reason = ReasonToFinishPlaying.EndOfStreamReached
-                                Exit Do
-                            End If
-                            Interlocked.Add(_Bytes, CLng(frame.Width) * frame.Height * 3)
-                            RaiseEvent NewFrame(Me, New NewFrameEventArgs(frame))
-                        End Using
-                        n += 1
-                    Loop
-                End Using ' the file is closed before PlayingFinished
-            Catch ex As Exception
-                RaiseEvent VideoSourceError(Me, New VideoSourceErrorEventArgs(ex.Message))
-                reason = ReasonToFinishPlaying.VideoSourceError
-            End Try
-            RaiseEvent PlayingFinished(Me, reason)
-        End Sub
+        Protected Overrides Function Run() As ReasonToFinishPlaying
+            Using reader As New AVIReader
+                reader.Open(Source)
+                Dim interval As Double = If(reader.FrameRate > 0, 1000 / reader.FrameRate, 40)
+                Dim clock As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                Dim n As Integer = 0
+                ' Frame n is due n intervals after the start.
+                Do Until WaitForStopRequest(CInt(Math.Max(0, n * interval - clock.ElapsedMilliseconds)))
+                    Dim frame As Bitmap = reader.GetNextFrame()
+                    If frame Is Nothing Then Return ReasonToFinishPlaying.EndOfStreamReached
+                    OnNewFrame(frame)
+                    n += 1
+                Loop
+            End Using
+            Return ReasonToFinishPlaying.StoppedByUser
+        End Function
 
     End Class
 

@@ -70,8 +70,9 @@ Namespace Video
             Return _StopEvent.WaitOne(ms)
         End Function
 
-        ''' <summary>Produces frames until StopRequested; throws on any failure.</summary>
-        Protected MustOverride Sub Run()
+        ''' <summary>Produces frames until StopRequested (StoppedByUser) or the source's end
+        ''' (EndOfStreamReached); throws on any failure.</summary>
+        Protected MustOverride Function Run() As ReasonToFinishPlaying
 
         ''' <summary>Counts the frame, raises NewFrame with it, then disposes it.</summary>
         Protected Sub OnNewFrame(frame As Bitmap)
@@ -86,7 +87,7 @@ Namespace Video
         Private Sub Work()
             Dim reason As ReasonToFinishPlaying = ReasonToFinishPlaying.StoppedByUser
             Try
-                Run()
+                reason = Run()
             Catch ex As Exception
                 If Not StopRequested Then
                     reason = ReasonToFinishPlaying.VideoSourceError
@@ -170,7 +171,7 @@ Namespace Video
             End Set
         End Property
 
-        Protected Overrides Sub Run()
+        Protected Overrides Function Run() As ReasonToFinishPlaying
             Using resp As HttpWebResponse = GetResponse(Source), stream As Stream = resp.GetResponseStream()
                 Dim contentType As String = If(resp.ContentType, "")
                 Dim at As Integer = contentType.IndexOf("boundary=", StringComparison.OrdinalIgnoreCase)
@@ -220,7 +221,8 @@ Namespace Video
                     len += n
                 Loop
             End Using
-        End Sub
+            Return ReasonToFinishPlaying.StoppedByUser
+        End Function
 
         Private Shared Function IndexOf(buf As Byte(), len As Integer, pattern As Byte(), from As Integer) As Integer
             For i As Integer = from To len - pattern.Length
@@ -250,7 +252,7 @@ Namespace Video
         ''' <summary>Adds a changing query parameter so no cache answers the request.</summary>
         Public Property PreventCaching As Boolean
 
-        Protected Overrides Sub Run()
+        Protected Overrides Function Run() As ReasonToFinishPlaying
             Dim src As String = Source
             Do Until StopRequested
                 Dim url As String = src
@@ -267,7 +269,8 @@ Namespace Video
                 If StopRequested Then Exit Do
                 OnNewFrame(DecodeJpeg(data, 0, data.Length))
             Loop
-        End Sub
+            Return ReasonToFinishPlaying.StoppedByUser
+        End Function
     End Class
 
 End Namespace
