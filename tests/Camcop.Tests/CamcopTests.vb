@@ -1,8 +1,6 @@
 ' Camcop as the program builds it: CamcopForm with its home page (camera list and settings) and
 ' camera page. The camera list file /CamerasPack/List.clf is put aside before each test and put
 ' back after it.
-Imports System.Reflection
-Imports System.Threading
 Imports AForge.Video.DirectShow
 Imports Camcop
 
@@ -38,52 +36,6 @@ Public MustInherit Class CamcopRig
         Dim devices As New FilterInfoCollection(FilterCategory.VideoInputDevice)
         Return devices(0).MonikerString
     End Function
-
-    ''' <summary>Runs the message loop until done() or the deadline; returns done().</summary>
-    Protected Shared Function Pump(done As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
-        Dim sw = Stopwatch.StartNew()
-        Do
-            Application.DoEvents()
-            If done() Then Return True
-            Thread.Sleep(20)
-        Loop While sw.ElapsedMilliseconds < ms
-        Return done()
-    End Function
-
-    ''' <summary>A designer part (Friend WithEvents) of owner by name; "CHP.CSP.CLP" goes down.</summary>
-    Protected Shared Function Part(Of T)(owner As Object, path As String) As T
-        Const flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        For Each name In path.Split("."c)
-            Dim type = owner.GetType()
-            Dim p = type.GetProperty(name, flags)
-            Do While p Is Nothing AndAlso type.GetField(name, flags) Is Nothing
-                type = type.BaseType
-                p = type.GetProperty(name, flags)
-            Loop
-            owner = If(p IsNot Nothing, p.GetValue(owner), type.GetField(name, flags).GetValue(owner))
-        Next
-        Return CType(owner, T)
-    End Function
-
-    ''' <summary>Clicks a tool strip item, a button or a Krypton button spec.</summary>
-    Protected Shared Sub Click(owner As Object, path As String)
-        Dim o = Part(Of Object)(owner, path)
-        If TypeOf o Is ToolStripItem Then
-            CType(o, ToolStripItem).PerformClick()
-        ElseIf TypeOf o Is ComponentFactory.Krypton.Toolkit.ButtonSpecAny Then
-            Part(Of Button)(o, "Button").PerformClick()
-        Else
-            CType(o, Button).PerformClick()
-        End If
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>Types into a text box: the text changes, then a key is released.</summary>
-    Protected Shared Sub Type(owner As Object, path As String, text As String)
-        Dim box = Part(Of TextBox)(owner, path)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.A)})
-    End Sub
 
     ''' <summary>
     ''' Answers the next modal windows (message boxes, input boxes) in turn: each step types its text,

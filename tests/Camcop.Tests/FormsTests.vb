@@ -2,7 +2,6 @@
 ' form, a camera on an MJPEG server at 127.0.0.1, the tools panel's buttons opening the forms,
 ' and the forms' own buttons and lists. Set CAMCOP_SHOTS to a folder to get a screenshot of
 ' each form there (ImageMagick's import, on the test's X display).
-Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
@@ -36,44 +35,6 @@ Friend Class FormsRig
         End Get
     End Property
 
-    ''' <summary>Runs the message loop until done() or the deadline; returns done().</summary>
-    Public Shared Function Pump(done As Func(Of Boolean), ms As Integer) As Boolean
-        Dim sw = Stopwatch.StartNew()
-        Do
-            Application.DoEvents()
-            If done() Then Return True
-            Thread.Sleep(20)
-        Loop While sw.ElapsedMilliseconds < ms
-        Return done()
-    End Function
-
-    ''' <summary>A field or property of owner (a designer's Friend WithEvents control) by name.</summary>
-    Public Shared Function Part(Of T)(owner As Object, name As String) As T
-        Const flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Dim type = owner.GetType()
-        Do While type IsNot Nothing
-            Dim p = type.GetProperty(name, flags)
-            If p IsNot Nothing AndAlso p.GetIndexParameters().Length = 0 Then Return CType(p.GetValue(owner), T)
-            Dim f = type.GetField(name, flags)
-            If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
-            type = type.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    ''' <summary>Clicks a tool strip item, a button or a Krypton button spec of owner.</summary>
-    Public Shared Sub Click(owner As Object, name As String)
-        Dim o = Part(Of Object)(owner, name)
-        If TypeOf o Is ToolStripItem Then
-            CType(o, ToolStripItem).PerformClick()
-        ElseIf TypeOf o Is ComponentFactory.Krypton.Toolkit.ButtonSpecAny Then
-            Part(Of Button)(o, "Button").PerformClick()
-        Else
-            CType(o, Button).PerformClick()
-        End If
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Clicks a tools panel button and returns the form it opened.</summary>
     Public Function Open(Of T As Form)(button As String) As T
         Click(Tools, button)
@@ -104,12 +65,6 @@ Friend Class FormsRig
                                If dialog IsNot Nothing Then CType(dialog.AcceptButton, Button).PerformClick()
                            End Sub
         t.Start()
-    End Sub
-
-    ''' <summary>Types text into a text box: the text changes, then a key is released.</summary>
-    Public Shared Sub Type(box As TextBox, text As String)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.A)})
     End Sub
 
     Public Shared Sub Shot(name As String)
@@ -143,21 +98,21 @@ Public Class FormsPagesTests
 
     <Fact> Public Sub PagesWaitForTheDeviceAndTimesStayAtLeastOneSecond()
         Using rig As New FormsRig(start:=False)
-            Dim imaging = FormsRig.Part(Of CameraImagingPanelScheduler)(rig.Open(Of CameraImagingForm)("MenuTSB_Imaging"), "CIPS")
+            Dim imaging = Part(Of CameraImagingPanelScheduler)(rig.Open(Of CameraImagingForm)("MenuTSB_Imaging"), "CIPS")
             Dim recording = rig.Open(Of CameraRecordingForm)("MenuTSB_Recording")
-            Dim user = FormsRig.Part(Of CameraRecordingPanelUser)(recording, "CRPU")
-            Dim scheduler = FormsRig.Part(Of CameraRecordingPanelScheduler)(recording, "CRPS")
+            Dim user = Part(Of CameraRecordingPanelUser)(recording, "CRPU")
+            Dim scheduler = Part(Of CameraRecordingPanelScheduler)(recording, "CRPS")
             Dim watching = rig.Open(Of CameraWatchingForm)("MenuTSB_Watching")
-            Dim start = FormsRig.Part(Of Button)(watching, "KB_StartWatching")
+            Dim start = Part(Of Button)(watching, "KB_StartWatching")
             Assert.False(imaging.Enabled OrElse user.Enabled OrElse scheduler.Enabled OrElse start.Enabled)
 
             rig.Cam.Device.Start()
             ' The pages follow CameraStarted, raised on the device's thread after IsRunning.
-            Assert.True(FormsRig.Pump(Function() imaging.Enabled AndAlso user.Enabled AndAlso scheduler.Enabled, 10000))
+            Assert.True(Pump(Function() imaging.Enabled AndAlso user.Enabled AndAlso scheduler.Enabled, 10000))
 
             ' A period, a length or a clip time of 00:00:00 becomes 00:00:01.
-            For Each picker In {FormsRig.Part(Of DateTimePicker)(imaging, "DTP_Period"), FormsRig.Part(Of DateTimePicker)(user, "DTP_Duration"),
-                                FormsRig.Part(Of DateTimePicker)(scheduler, "DTP_Period"), FormsRig.Part(Of DateTimePicker)(scheduler, "DTP_Interval")}
+            For Each picker In {Part(Of DateTimePicker)(imaging, "DTP_Period"), Part(Of DateTimePicker)(user, "DTP_Duration"),
+                                Part(Of DateTimePicker)(scheduler, "DTP_Period"), Part(Of DateTimePicker)(scheduler, "DTP_Interval")}
                 picker.Value = Today.AddSeconds(5)
                 picker.Value = Today
                 Assert.Equal(TimeSpan.FromSeconds(1), picker.Value.TimeOfDay)
@@ -172,24 +127,24 @@ Public Class FormsImagingTests
     <Fact> Public Sub PeriodicShotsEverySecondUntilAStopTimeAreWrittenShownAndEnd()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraImagingForm)("MenuTSB_Imaging")
-            Dim page = FormsRig.Part(Of CameraImagingPanelScheduler)(form, "CIPS")
+            Dim page = Part(Of CameraImagingPanelScheduler)(form, "CIPS")
             Assert.True(page.Visible AndAlso page.Enabled)
             Dim ended = False, shown As String = Nothing
             AddHandler rig.Cam.CameraPeriodicShotsEnded, Sub() ended = True
-            AddHandler rig.Cam.CameraSchedulerImageSaved, Sub() shown = FormsRig.Part(Of CameraImageBox)(page, "CIB").SelectedImagePath
-            FormsRig.Part(Of CheckBox)(page, "KCB_StopAt").Checked = True
-            FormsRig.Part(Of DateTimePicker)(page, "DTP_StopAt").Value = Now.AddSeconds(3)
-            FormsRig.Click(page, "KB_StartShots")
-            Assert.True(FormsRig.Part(Of Button)(page, "KB_StopShots").Enabled)
-            Assert.True(FormsRig.Pump(Function() shown IsNot Nothing, 5000), "No shot was shown.")
+            AddHandler rig.Cam.CameraSchedulerImageSaved, Sub() shown = Part(Of CameraImageBox)(page, "CIB").SelectedImagePath
+            Part(Of CheckBox)(page, "KCB_StopAt").Checked = True
+            Part(Of DateTimePicker)(page, "DTP_StopAt").Value = Now.AddSeconds(3)
+            Click(page, "KB_StartShots")
+            Assert.True(Part(Of Button)(page, "KB_StopShots").Enabled)
+            Assert.True(Pump(Function() shown IsNot Nothing, 5000), "No shot was shown.")
             FormsRig.Shot("imaging")
 
-            Assert.True(FormsRig.Pump(Function() ended, 10000), "The periodic shots did not end.")
+            Assert.True(Pump(Function() ended, 10000), "The periodic shots did not end.")
             Dim shots = rig.Cam.Directory.ImagesListFromScheduler.OrderBy(Function(p) Path.GetFileName(p)).ToList()
             Assert.InRange(shots.Count, 2, 6)
             Assert.All(shots, Sub(p) Assert.Matches("^S\d{10}\.jpg$", Path.GetFileName(p)))
             Assert.Equal(shots.Last(), shown)
-            Assert.True(FormsRig.Part(Of Button)(page, "KB_StartShots").Enabled)
+            Assert.True(Part(Of Button)(page, "KB_StartShots").Enabled)
             rig.CloseThrough(form, "MenuTSB_Close", "MenuTSB_Imaging")
         End Using
     End Sub
@@ -201,24 +156,24 @@ Public Class FormsRecordingTests
     <Fact> Public Sub UserPageRecordsAThreeSecondClipByItselfAndShowsIt()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraRecordingForm)("MenuTSB_Recording")
-            Dim page = FormsRig.Part(Of CameraRecordingPanelUser)(form, "CRPU")
+            Dim page = Part(Of CameraRecordingPanelUser)(form, "CRPU")
             Assert.True(page.Visible AndAlso page.Enabled)
             Dim video As String = Nothing
             AddHandler rig.Cam.CameraRecordingFinished, Sub(s, e) video = e.VideoPath
-            FormsRig.Part(Of CheckBox)(page, "KCB_Duration").Checked = True
-            FormsRig.Part(Of DateTimePicker)(page, "DTP_Duration").Value = Today.AddSeconds(3)
+            Part(Of CheckBox)(page, "KCB_Duration").Checked = True
+            Part(Of DateTimePicker)(page, "DTP_Duration").Value = Today.AddSeconds(3)
             Dim clock = Stopwatch.StartNew()
-            FormsRig.Click(page, "KB_StartRecord")
-            Assert.True(FormsRig.Pump(Function() FormsRig.Part(Of Button)(page, "KB_StopRecord").Enabled, 3000), "The recording did not start.")
+            Click(page, "KB_StartRecord")
+            Assert.True(Pump(Function() Part(Of Button)(page, "KB_StopRecord").Enabled, 3000), "The recording did not start.")
             FormsRig.Shot("recording-user")
 
-            Assert.True(FormsRig.Pump(Function() video IsNot Nothing, 10000), "The recording did not end by itself.")
+            Assert.True(Pump(Function() video IsNot Nothing, 10000), "The recording did not end by itself.")
             Assert.InRange(clock.Elapsed.TotalSeconds, 3, 8)
             Assert.Matches("^U\d{10}\.avi$", Path.GetFileName(video))
             Assert.Equal({video}, rig.Cam.Directory.VideosList.ToArray())
-            Assert.Equal(video, FormsRig.Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
-            Assert.True(FormsRig.Part(Of Boolean)(FormsRig.Part(Of CameraAviBox)(page, "CAB"), "_IsLoaded"), "The clip is not shown.")
-            Assert.True(FormsRig.Part(Of Button)(page, "KB_StartRecord").Enabled)
+            Assert.Equal(video, Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
+            Assert.True(Part(Of Boolean)(Part(Of CameraAviBox)(page, "CAB"), "_IsLoaded"), "The clip is not shown.")
+            Assert.True(Part(Of Button)(page, "KB_StartRecord").Enabled)
             rig.CloseThrough(form, "MenuTSB_Close", "MenuTSB_Recording")
         End Using
     End Sub
@@ -226,51 +181,51 @@ Public Class FormsRecordingTests
     <Fact> Public Sub UserPageStopKeepsTheClipAndCancelDropsIt()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraRecordingForm)("MenuTSB_Recording")
-            Dim page = FormsRig.Part(Of CameraRecordingPanelUser)(form, "CRPU")
-            Dim recording = Function() FormsRig.Part(Of Button)(page, "KB_StopRecord").Enabled
-            Dim idle = Function() FormsRig.Part(Of Button)(page, "KB_StartRecord").Enabled AndAlso Not rig.Cam.Recording.IsUserRecording
+            Dim page = Part(Of CameraRecordingPanelUser)(form, "CRPU")
+            Dim recording = Function() Part(Of Button)(page, "KB_StopRecord").Enabled
+            Dim idle = Function() Part(Of Button)(page, "KB_StartRecord").Enabled AndAlso Not rig.Cam.Recording.IsUserRecording
 
-            FormsRig.Click(page, "KB_StartRecord")
-            Assert.True(FormsRig.Pump(recording, 3000))
-            FormsRig.Pump(Function() False, 500)
-            FormsRig.Click(page, "KB_StopRecord")
-            Assert.True(FormsRig.Pump(idle, 5000), "Stop did not end the recording.")
+            Click(page, "KB_StartRecord")
+            Assert.True(Pump(recording, 3000))
+            Pump(Function() False, 500)
+            Click(page, "KB_StopRecord")
+            Assert.True(Pump(idle, 5000), "Stop did not end the recording.")
             Dim kept = rig.Cam.Directory.VideosList
             Assert.Single(kept)
-            Assert.Equal(kept(0), FormsRig.Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
+            Assert.Equal(kept(0), Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
 
-            FormsRig.Click(page, "KB_StartRecord")
-            Assert.True(FormsRig.Pump(recording, 3000))
-            FormsRig.Pump(Function() False, 500)
-            FormsRig.Click(page, "KB_CancelRecord")
-            Assert.True(FormsRig.Pump(idle, 5000), "Cancel did not end the recording.")
+            Click(page, "KB_StartRecord")
+            Assert.True(Pump(recording, 3000))
+            Pump(Function() False, 500)
+            Click(page, "KB_CancelRecord")
+            Assert.True(Pump(idle, 5000), "Cancel did not end the recording.")
             Assert.Equal(kept, rig.Cam.Directory.VideosList)
             Assert.Empty(Directory.GetFiles(rig.Cam.Directory.VideosFolderPath, "temp*"))
-            Assert.False(FormsRig.Part(Of Button)(page, "KB_CancelRecord").Enabled)
+            Assert.False(Part(Of Button)(page, "KB_CancelRecord").Enabled)
         End Using
     End Sub
 
     <Fact> Public Sub SchedulerPageWritesAClipEveryPeriodAndStops()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraRecordingForm)("MenuTSB_Recording")
-            FormsRig.Click(form, "MenuTSB_Scheduler")
-            Dim page = FormsRig.Part(Of CameraRecordingPanelScheduler)(form, "CRPS")
+            Click(form, "MenuTSB_Scheduler")
+            Dim page = Part(Of CameraRecordingPanelScheduler)(form, "CRPS")
             Assert.True(page.Visible AndAlso page.Enabled)
             Dim finished = False, shown As String = Nothing
             AddHandler rig.Cam.CameraPeriodicRecordsFinished, Sub() finished = True
-            FormsRig.Part(Of CheckBox)(page, "KCB_StopAt").Checked = True
-            FormsRig.Part(Of DateTimePicker)(page, "DTP_StopAt").Value = Now.AddSeconds(5)
-            FormsRig.Click(page, "KB_StartRecords")
-            Assert.True(FormsRig.Part(Of Button)(page, "KB_StopRecords").Enabled)
+            Part(Of CheckBox)(page, "KCB_StopAt").Checked = True
+            Part(Of DateTimePicker)(page, "DTP_StopAt").Value = Now.AddSeconds(5)
+            Click(page, "KB_StartRecords")
+            Assert.True(Part(Of Button)(page, "KB_StopRecords").Enabled)
             FormsRig.Shot("recording-scheduler")
 
-            Assert.True(FormsRig.Pump(Function() finished AndAlso Not rig.Cam.Recording.IsSchedulerRecording, 15000), "The scheduled records did not stop.")
+            Assert.True(Pump(Function() finished AndAlso Not rig.Cam.Recording.IsSchedulerRecording, 15000), "The scheduled records did not stop.")
             Dim clips = rig.Cam.Directory.VideosListFromScheduler.OrderBy(Function(p) Path.GetFileName(p)).ToList()
             Assert.InRange(clips.Count, 2, 3)
             Assert.All(clips, Sub(p) Assert.Matches("^S\d{10}\.avi$", Path.GetFileName(p)))
-            Assert.Equal(clips.Last(), FormsRig.Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
-            Assert.True(FormsRig.Part(Of Button)(page, "KB_StartRecords").Enabled)
-            Assert.False(FormsRig.Part(Of Button)(page, "KB_StopRecords").Enabled)
+            Assert.Equal(clips.Last(), Part(Of CameraAviBox)(page, "CAB").SelectedAviFile)
+            Assert.True(Part(Of Button)(page, "KB_StartRecords").Enabled)
+            Assert.False(Part(Of Button)(page, "KB_StopRecords").Enabled)
             rig.CloseThrough(form, "MenuTSB_Close", "MenuTSB_Recording")
         End Using
     End Sub
@@ -282,7 +237,7 @@ Public Class FormsDirectoryTests
     <Fact> Public Sub ImagesPageListsFiltersShowsAndExportsTheShots()
         Using rig As New FormsRig()
             For i = 1 To 2
-                FormsRig.Click(rig.Tools, "MenuTSB_TakeAShot")
+                Click(rig.Tools, "MenuTSB_TakeAShot")
                 Thread.Sleep(20)
             Next
             Dim user = rig.Cam.Directory.ImagesListFromUser.OrderByDescending(Function(p) Path.GetFileName(p)).ToList()
@@ -290,23 +245,23 @@ Public Class FormsDirectoryTests
             File.Copy(user(0), Path.Combine(rig.Cam.Directory.ImagesFolderPath, "S0000000000.jpg"))
 
             Dim form = rig.Open(Of CameraDirectoryForm)("MenuTSB_Directory")
-            Dim page = FormsRig.Part(Of CameraDirectoryPanelImages)(form, "CDPI")
-            Dim list = FormsRig.Part(Of ListBox)(page, "ImagesList_KLB")
-            Dim count = FormsRig.Part(Of ToolStripItem)(page, "HeaderTSL_ImagesCount")
-            Dim box = FormsRig.Part(Of CameraImageBox)(page, "CIB")
+            Dim page = Part(Of CameraDirectoryPanelImages)(form, "CDPI")
+            Dim list = Part(Of ListBox)(page, "ImagesList_KLB")
+            Dim count = Part(Of ToolStripItem)(page, "HeaderTSL_ImagesCount")
+            Dim box = Part(Of CameraImageBox)(page, "CIB")
             Assert.True(page.Visible)
             Assert.Equal({Path.GetFileName(user(0)), Path.GetFileName(user(1)), "S0000000000.jpg"}, list.Items.Cast(Of String)().ToArray())
             Assert.StartsWith("3 - ", count.Text)
             Assert.Equal(user(0), box.SelectedImagePath)
             FormsRig.Shot("directory-images")
 
-            FormsRig.Click(page, "CMS_FSI")
+            Click(page, "CMS_FSI")
             Assert.Equal({"S0000000000.jpg"}, list.Items.Cast(Of String)().ToArray())
             Assert.StartsWith("1/3 - ", count.Text)
-            FormsRig.Click(page, "CMS_FDI")
+            Click(page, "CMS_FDI")
             Assert.Empty(list.Items)
             Assert.StartsWith("0/3 - ", count.Text)
-            FormsRig.Click(page, "CMS_FUI")
+            Click(page, "CMS_FUI")
             Assert.Equal(2, list.Items.Count)
             list.SelectedIndex = 1
             Assert.Equal(user(1), box.SelectedImagePath)
@@ -314,9 +269,9 @@ Public Class FormsDirectoryTests
             Dim target = Path.Combine(Path.GetTempPath(), "dev6-export-" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(target)
             Try
-                FormsRig.Part(Of FolderBrowserDialog)(page, "FBD").SelectedPath = target
+                Part(Of FolderBrowserDialog)(page, "FBD").SelectedPath = target
                 FormsRig.AnswerNextDialog()
-                FormsRig.Click(page, "HeaderTSB_ExportImage")
+                Click(page, "HeaderTSB_ExportImage")
                 Assert.Equal({Path.GetFileName(user(1))}, Directory.GetFiles(target).Select(Function(p) Path.GetFileName(p)).ToArray())
             Finally
                 Directory.Delete(target, True)
@@ -327,30 +282,30 @@ Public Class FormsDirectoryTests
 
     <Fact> Public Sub VideosAndReportsPagesListTheirFiles()
         Using rig As New FormsRig()
-            FormsRig.Click(rig.Tools, "MenuTSB_StartRecord")
-            Assert.True(FormsRig.Pump(Function() rig.Cam.Recording.IsUserRecording, 3000))
-            FormsRig.Pump(Function() False, 500)
-            FormsRig.Click(rig.Tools, "MenuTSB_StopRecord")
-            Assert.True(FormsRig.Pump(Function() Not rig.Cam.Recording.IsUserRecording, 5000))
+            Click(rig.Tools, "MenuTSB_StartRecord")
+            Assert.True(Pump(Function() rig.Cam.Recording.IsUserRecording, 3000))
+            Pump(Function() False, 500)
+            Click(rig.Tools, "MenuTSB_StopRecord")
+            Assert.True(Pump(Function() Not rig.Cam.Recording.IsUserRecording, 5000))
             Dim video = rig.Cam.Directory.VideosList.Single()
 
             Dim form = rig.Open(Of CameraDirectoryForm)("MenuTSB_Directory")
-            FormsRig.Click(form, "MenuTSB_Videos")
-            Dim videos = FormsRig.Part(Of CameraDirectoryPanelVideos)(form, "CDPV")
+            Click(form, "MenuTSB_Videos")
+            Dim videos = Part(Of CameraDirectoryPanelVideos)(form, "CDPV")
             Assert.True(videos.Visible)
-            Assert.Equal({Path.GetFileName(video)}, FormsRig.Part(Of ListBox)(videos, "VideosList_KLB").Items.Cast(Of String)().ToArray())
-            Assert.StartsWith("1 - ", FormsRig.Part(Of ToolStripItem)(videos, "HeaderTSL_VideosCount").Text)
-            Assert.Equal(video, FormsRig.Part(Of CameraAviBox)(videos, "CAB").SelectedAviFile)
+            Assert.Equal({Path.GetFileName(video)}, Part(Of ListBox)(videos, "VideosList_KLB").Items.Cast(Of String)().ToArray())
+            Assert.StartsWith("1 - ", Part(Of ToolStripItem)(videos, "HeaderTSL_VideosCount").Text)
+            Assert.Equal(video, Part(Of CameraAviBox)(videos, "CAB").SelectedAviFile)
             FormsRig.Shot("directory-videos")
 
-            FormsRig.Click(form, "MenuTSB_Reports")
-            Dim reports = FormsRig.Part(Of CameraDirectoryPanelReports)(form, "CDPR")
+            Click(form, "MenuTSB_Reports")
+            Dim reports = Part(Of CameraDirectoryPanelReports)(form, "CDPR")
             Assert.True(reports.Visible)
             Dim dir = rig.Cam.Directory
-            Assert.Equal(dir.InfosFilePath, FormsRig.Part(Of Label)(reports, "KL_InfosFilePath").Text)
-            Assert.Equal(dir.NotesFilePath, FormsRig.Part(Of Label)(reports, "KL_NotesFilePath").Text)
-            Assert.Equal(dir.ReportsFilePath, FormsRig.Part(Of Label)(reports, "KL_ReportsFilePath").Text)
-            Assert.Equal(dir.ReportsFilePath.FileSize.SizeString(2), FormsRig.Part(Of Label)(reports, "KL_ReportsFileSize").Text)
+            Assert.Equal(dir.InfosFilePath, Part(Of Label)(reports, "KL_InfosFilePath").Text)
+            Assert.Equal(dir.NotesFilePath, Part(Of Label)(reports, "KL_NotesFilePath").Text)
+            Assert.Equal(dir.ReportsFilePath, Part(Of Label)(reports, "KL_ReportsFilePath").Text)
+            Assert.Equal(dir.ReportsFilePath.FileSize.SizeString(2), Part(Of Label)(reports, "KL_ReportsFileSize").Text)
             ' The reports page writes the reports collected so far (the device's and the recording's).
             Assert.Equal(rig.Cam.Reporting.ReportsList.Count, CType(PersistingUtilities.LoadData(dir.ReportsFilePath), List(Of CameraReport)).Count)
             FormsRig.Shot("directory-reports")
@@ -367,15 +322,15 @@ Public Class FormsInfosTests
             Dim infos = CType(rig.Cam.Infos, MjpegCameraInfos)
             Dim timeout = infos.RequestTimeOut
             Dim form = rig.Open(Of CameraInfosForm)("MenuTSB_Infos")
-            FormsRig.Click(form, "MenuTSB_Login")
-            Dim login = FormsRig.Part(Of CameraInfosPanelLogin)(form, "CIPL")
+            Click(form, "MenuTSB_Login")
+            Dim login = Part(Of CameraInfosPanelLogin)(form, "CIPL")
             Assert.True(login.Visible AndAlso login.Enabled)
-            FormsRig.Part(Of TextBox)(login, "KTB_UserName").Text = "guard"
-            FormsRig.Part(Of TextBox)(login, "KTB_Password").Text = "secret"
-            FormsRig.Click(form, "MenuTSB_Http")
-            Dim http = FormsRig.Part(Of CameraInfosPanelConnection)(form, "CIPC")
-            FormsRig.Click(http, "KTB_RT_Right")
-            Assert.Equal(String.Format("{0} seconds", timeout + 5), FormsRig.Part(Of TextBox)(http, "KTB_RT").Text)
+            Part(Of TextBox)(login, "KTB_UserName").Text = "guard"
+            Part(Of TextBox)(login, "KTB_Password").Text = "secret"
+            Click(form, "MenuTSB_Http")
+            Dim http = Part(Of CameraInfosPanelConnection)(form, "CIPC")
+            Click(http, "KTB_RT_Right")
+            Assert.Equal(String.Format("{0} seconds", timeout + 5), Part(Of TextBox)(http, "KTB_RT").Text)
             FormsRig.Shot("infos")
             rig.CloseThrough(form, "MenuTSB_Save", "MenuTSB_Infos")
 
@@ -386,10 +341,10 @@ Public Class FormsInfosTests
             Assert.Equal(timeout + 5, saved.RequestTimeOut)
 
             form = rig.Open(Of CameraInfosForm)("MenuTSB_Infos")
-            FormsRig.Click(form, "MenuTSB_Login")
-            FormsRig.Part(Of TextBox)(FormsRig.Part(Of CameraInfosPanelLogin)(form, "CIPL"), "KTB_UserName").Text = "other"
-            FormsRig.Click(form, "MenuTSB_Http")
-            FormsRig.Click(FormsRig.Part(Of CameraInfosPanelConnection)(form, "CIPC"), "KTB_RT_Right")
+            Click(form, "MenuTSB_Login")
+            Part(Of TextBox)(Part(Of CameraInfosPanelLogin)(form, "CIPL"), "KTB_UserName").Text = "other"
+            Click(form, "MenuTSB_Http")
+            Click(Part(Of CameraInfosPanelConnection)(form, "CIPC"), "KTB_RT_Right")
             rig.CloseThrough(form, "MenuTSB_Cancel", "MenuTSB_Infos")
             Assert.Equal("guard", infos.Login)
             Assert.Equal(timeout + 5, infos.RequestTimeOut)
@@ -404,10 +359,10 @@ Public Class FormsInfosTests
             Dim infos = CType(rig.Cam.Infos, MjpegCameraInfos)
             infos.ForceBasicAuthentication = False
             Dim form = rig.Open(Of CameraInfosForm)("MenuTSB_Infos")
-            FormsRig.Click(form, "MenuTSB_Login")
-            Dim login = FormsRig.Part(Of CameraInfosPanelLogin)(form, "CIPL")
-            FormsRig.Part(Of TextBox)(login, "KTB_UserName").Text = "guard"
-            FormsRig.Part(Of TextBox)(login, "KTB_Password").Text = " "
+            Click(form, "MenuTSB_Login")
+            Dim login = Part(Of CameraInfosPanelLogin)(form, "CIPL")
+            Part(Of TextBox)(login, "KTB_UserName").Text = "guard"
+            Part(Of TextBox)(login, "KTB_Password").Text = " "
             rig.CloseThrough(form, "MenuTSB_Save", "MenuTSB_Infos")
             Dim saved = CType(PersistingUtilities.LoadData(rig.Cam.Directory.InfosFilePath), MjpegCameraInfos)
             Assert.Equal({"", ""}, {saved.Login, saved.Password})
@@ -421,32 +376,32 @@ Public Class FormsReportingTests
 
     <Fact> Public Sub ReportsAreListedFilteredBySourceAndTypeAndSaved()
         Using rig As New FormsRig()
-            FormsRig.Click(rig.Tools, "MenuTSB_TakeAShot")
+            Click(rig.Tools, "MenuTSB_TakeAShot")
             Dim all = rig.Cam.Reporting.ReportsList.Count
             Dim form = rig.Open(Of CameraReportingForm)("MenuTSB_Reporting")
-            FormsRig.Click(form, "MenuTSB_Reports")
-            Dim page = FormsRig.Part(Of CameraReportingPanelReports)(form, "CRPR")
-            Dim list = FormsRig.Part(Of ListBox)(page, "ReportsList_KLB")
-            Dim count = FormsRig.Part(Of ToolStripItem)(page, "HeaderTSL_ItemsCount")
+            Click(form, "MenuTSB_Reports")
+            Dim page = Part(Of CameraReportingPanelReports)(form, "CRPR")
+            Dim list = Part(Of ListBox)(page, "ReportsList_KLB")
+            Dim count = Part(Of ToolStripItem)(page, "HeaderTSL_ItemsCount")
             Assert.True(page.Visible)
             Assert.Equal(all, list.Items.Count)
             Assert.Equal(CStr(all), count.Text)
             FormsRig.Shot("reporting-reports")
 
-            FormsRig.Click(page, "CMS_SourceFilter_Imaging")
-            FormsRig.Click(page, "HeaderTSB_Filter")
+            Click(page, "CMS_SourceFilter_Imaging")
+            Click(page, "HeaderTSB_Filter")
             Assert.Equal(1, list.Items.Count)
             Assert.Equal("1", count.Text)
-            Assert.Equal(CameraReportSource.Imaging.ToText & " - " & CameraReportType.Activity.ToText, FormsRig.Part(Of TextBox)(page, "Report_KTB_Title").Text)
-            FormsRig.Click(page, "CMS_TypeFilter_Errors")
-            FormsRig.Click(page, "HeaderTSB_Filter")
+            Assert.Equal(CameraReportSource.Imaging.ToText & " - " & CameraReportType.Activity.ToText, Part(Of TextBox)(page, "Report_KTB_Title").Text)
+            Click(page, "CMS_TypeFilter_Errors")
+            Click(page, "HeaderTSB_Filter")
             Assert.Empty(list.Items)
-            FormsRig.Click(page, "CMS_SourceFilter_Device")
-            FormsRig.Click(page, "CMS_TypeFilter_Activities")
-            FormsRig.Click(page, "HeaderTSB_Filter")
+            Click(page, "CMS_SourceFilter_Device")
+            Click(page, "CMS_TypeFilter_Activities")
+            Click(page, "HeaderTSB_Filter")
             Assert.Equal(all - 1, list.Items.Count)
 
-            FormsRig.Click(page, "HeaderTSB_Save")
+            Click(page, "HeaderTSB_Save")
             Assert.Equal(all, list.Items.Count)
             Dim saved = CType(PersistingUtilities.LoadData(rig.Cam.Directory.ReportsFilePath), List(Of CameraReport))
             Assert.Equal(rig.Cam.Reporting.ReportsList.Select(Function(r) r.Description), saved.Select(Function(r) r.Description))
@@ -457,28 +412,28 @@ Public Class FormsReportingTests
     <Fact> Public Sub ANoteIsAddedEditedDeletedAndSaved()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraReportingForm)("MenuTSB_Reporting")
-            Dim page = FormsRig.Part(Of CameraReportingPanelNotes)(form, "CRPN")
-            Dim list = FormsRig.Part(Of ListBox)(page, "NotesList_KLB")
+            Dim page = Part(Of CameraReportingPanelNotes)(form, "CRPN")
+            Dim list = Part(Of ListBox)(page, "NotesList_KLB")
             Dim saved = Function() CType(PersistingUtilities.LoadData(rig.Cam.Directory.NotesFilePath), List(Of CameraNote))
             Assert.True(page.Visible)
             Assert.Empty(list.Items)
 
-            FormsRig.Click(page, "HeaderTSB_AddNote")
+            Click(page, "HeaderTSB_AddNote")
             Assert.Equal(1, list.Items.Count)
-            Dim title = FormsRig.Part(Of TextBox)(page, "Note_KTB_Title")
-            Dim details = FormsRig.Part(Of TextBox)(page, "Note_KTB_Details")
+            Dim title = Part(Of TextBox)(page, "Note_KTB_Title")
+            Dim details = Part(Of TextBox)(page, "Note_KTB_Details")
             Assert.Equal(rig.Cam.Reporting.NotesList(0).Title, title.Text)
-            FormsRig.Type(title, "Back door")
-            FormsRig.Type(details, "Left open at noon")
+            Type(title, "Back door")
+            Type(details, "Left open at noon")
             FormsRig.Shot("reporting-notes")
-            FormsRig.Click(form, "MenuTSB_Save")
+            Click(form, "MenuTSB_Save")
             Dim note = saved().Single()
             Assert.Equal({"Back door", "Left open at noon"}, {note.Title, note.Details})
 
-            FormsRig.Click(page, "HeaderTSB_DeleteNote")
+            Click(page, "HeaderTSB_DeleteNote")
             Assert.Empty(list.Items)
             Assert.Empty(rig.Cam.Reporting.NotesList)
-            FormsRig.Click(page, "HeaderTSB_Save")
+            Click(page, "HeaderTSB_Save")
             Assert.Empty(saved())
             rig.CloseThrough(form, "MenuTSB_Close", "MenuTSB_Reporting")
         End Using
@@ -491,12 +446,12 @@ Public Class FormsWatchingTests
     <Fact> Public Sub MotionIsWatchedNowAndBetweenTwoTimesWithAlarmAndReaction()
         Using rig As New FormsRig()
             Dim form = rig.Open(Of CameraWatchingForm)("MenuTSB_Watching")
-            Dim start = FormsRig.Part(Of Button)(form, "KB_StartWatching")
-            Dim [stop] = FormsRig.Part(Of Button)(form, "KB_StopWatching")
+            Dim start = Part(Of Button)(form, "KB_StartWatching")
+            Dim [stop] = Part(Of Button)(form, "KB_StopWatching")
             Assert.True(start.Enabled)
-            FormsRig.Part(Of ComboBox)(form, "KCB_SoundAlarm").SelectedIndex = CameraMotionAlarmType.Alarm1
-            FormsRig.Part(Of ComboBox)(form, "KCB_MotionReaction").SelectedIndex = CameraMotionReactionType.ImagesShots
-            FormsRig.Click(form, "KB_StartWatching")
+            Part(Of ComboBox)(form, "KCB_SoundAlarm").SelectedIndex = CameraMotionAlarmType.Alarm1
+            Part(Of ComboBox)(form, "KCB_MotionReaction").SelectedIndex = CameraMotionReactionType.ImagesShots
+            Click(form, "KB_StartWatching")
             Assert.True(rig.Cam.Watching.IsRunning)
             Assert.True([stop].Enabled AndAlso Not start.Enabled)
             Assert.Equal(CameraMotionAlarmType.Alarm1, rig.Cam.Watching.MotionAlarm)
@@ -504,25 +459,25 @@ Public Class FormsWatchingTests
 
             ' A scene that keeps changing is motion: the reaction saves detector shots.
             Dim flip = False
-            Assert.True(FormsRig.Pump(Function()
+            Assert.True(Pump(Function()
                                           flip = Not flip
                                           rig.Server.Frame = TestCameraServer.MakeFrame(320, 240, If(flip, Color.White, Color.Black))
                                           Return rig.Cam.Directory.ImagesListFromDetectorCount > 0
                                       End Function, 5000), "Motion saved no detector shot.")
             FormsRig.Shot("watching")
-            FormsRig.Click(form, "KB_StopWatching")
-            Assert.True(FormsRig.Pump(Function() Not rig.Cam.Watching.IsRunning AndAlso start.Enabled, 3000))
+            Click(form, "KB_StopWatching")
+            Assert.True(Pump(Function() Not rig.Cam.Watching.IsRunning AndAlso start.Enabled, 3000))
 
-            FormsRig.Part(Of CheckBox)(form, "KCB_TimedWatching").Checked = True
-            FormsRig.Part(Of DateTimePicker)(form, "DTP_StartAt").Value = Now.AddSeconds(2)
-            FormsRig.Part(Of DateTimePicker)(form, "DTP_StopAt").Value = Now.AddSeconds(4)
-            FormsRig.Click(form, "KB_StartWatching")
+            Part(Of CheckBox)(form, "KCB_TimedWatching").Checked = True
+            Part(Of DateTimePicker)(form, "DTP_StartAt").Value = Now.AddSeconds(2)
+            Part(Of DateTimePicker)(form, "DTP_StopAt").Value = Now.AddSeconds(4)
+            Click(form, "KB_StartWatching")
             Assert.True(rig.Cam.Watching.IsWaiting)
             Assert.Equal("Cancel Watching", [stop].Text)
-            Assert.True(FormsRig.Pump(Function() rig.Cam.Watching.IsRunning, 5000), "The timed watching did not start.")
-            Assert.True(FormsRig.Pump(Function() Not rig.Cam.Watching.IsRunning AndAlso start.Enabled, 6000), "The timed watching did not stop.")
+            Assert.True(Pump(Function() rig.Cam.Watching.IsRunning, 5000), "The timed watching did not start.")
+            Assert.True(Pump(Function() Not rig.Cam.Watching.IsRunning AndAlso start.Enabled, 6000), "The timed watching did not stop.")
             form.Close()
-            Assert.True(FormsRig.Pump(Function() FormsRig.Part(Of ToolStripItem)(rig.Tools, "MenuTSB_Watching").Enabled, 3000))
+            Assert.True(Pump(Function() Part(Of ToolStripItem)(rig.Tools, "MenuTSB_Watching").Enabled, 3000))
         End Using
     End Sub
 
@@ -532,22 +487,22 @@ Public Class FormsStatusBarTests
 
     <Fact> Public Sub DetailsDialogShowsTheLastReport()
         Using rig As New FormsRig()
-            FormsRig.Click(rig.Tools, "MenuTSB_TakeAShot")
+            Click(rig.Tools, "MenuTSB_TakeAShot")
             Dim last = rig.Cam.Reporting.ReportsList.Last()
             Assert.IsType(Of CameraUserImageSavedReport)(last)
-            Assert.Equal(last.Description, FormsRig.Part(Of Control)(rig.Panel, "StatusBar").Text)
-            FormsRig.Click(rig.Panel, "StatusBar_BSA_Details")
+            Assert.Equal(last.Description, Part(Of Control)(rig.Panel, "StatusBar").Text)
+            Click(rig.Panel, "StatusBar_BSA_Details")
             Dim dialog As CameraReportDialog = Nothing
-            Assert.True(FormsRig.Pump(Function()
+            Assert.True(Pump(Function()
                                           dialog = Application.OpenForms.OfType(Of CameraReportDialog)().FirstOrDefault()
                                           Return dialog IsNot Nothing
                                       End Function, 3000))
             Assert.Same(last, dialog.Report)
-            Assert.Equal(last.Description, FormsRig.Part(Of TextBox)(dialog, "KTB_ReportDescription").Text)
+            Assert.Equal(last.Description, Part(Of TextBox)(dialog, "KTB_ReportDescription").Text)
             Assert.Equal(last.Source.ToText & " " & last.Type.ToText, dialog.Text)
             FormsRig.Shot("report-dialog")
-            FormsRig.Click(dialog, "KB_Ok")
-            Assert.True(FormsRig.Pump(Function() Not dialog.Visible, 3000))
+            Click(dialog, "KB_Ok")
+            Assert.True(Pump(Function() Not dialog.Visible, 3000))
         End Using
     End Sub
 
