@@ -5,7 +5,7 @@ Imports AForge.Video.DirectShow
 
 ''' <summary>Records a camera's device and imaging events as "Name: description" and waits for them.</summary>
 Friend Class DeviceEventLog
-    Private ReadOnly _Lines As New List(Of String)
+    Inherits TestEventLog
 
     Public Sub New(cam As Camera)
         AddHandler cam.CameraStarting, Sub(s, e) Add("Starting", e.Description)
@@ -22,32 +22,14 @@ Friend Class DeviceEventLog
         AddHandler cam.CameraUserImageNotSaved, Sub(s, e) Add("ImageNotSaved", e.Description)
     End Sub
 
-    Private Sub Add(name As String, text As String)
-        SyncLock _Lines
-            _Lines.Add(name & ": " & text)
-            Monitor.PulseAll(_Lines)
-        End SyncLock
-    End Sub
-
     ''' <summary>The text of the last event called name, waiting up to ms for it to come.</summary>
     Public Function WaitFor(name As String, Optional ms As Integer = 5000) As String
-        Dim deadline = Date.Now.AddMilliseconds(ms)
-        SyncLock _Lines
-            Do
-                Dim line = _Lines.LastOrDefault(Function(l) l.StartsWith(name & ": "))
-                If line IsNot Nothing Then Return line.Substring(name.Length + 2)
-                Dim left = deadline - Date.Now
-                If left <= TimeSpan.Zero Then Throw New TimeoutException(name & " not raised; got: " & String.Join(" | ", _Lines))
-                Monitor.Wait(_Lines, left)
-            Loop
-        End SyncLock
+        Return CStr(WaitAll(name, 1, ms).Last())
     End Function
 
     ''' <summary>The names of the events so far, without the per-second ticks.</summary>
-    Public Function Names() As String()
-        SyncLock _Lines
-            Return _Lines.Select(Function(l) l.Substring(0, l.IndexOf(":"c))).Where(Function(n) n <> "Second").ToArray()
-        End SyncLock
+    Public Overrides Function Names() As String()
+        Return MyBase.Names().Where(Function(n) n <> "Second").ToArray()
     End Function
 End Class
 

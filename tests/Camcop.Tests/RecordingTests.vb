@@ -6,33 +6,11 @@ Imports AForge.Video.VFW
 
 ''' <summary>Records "Name: text" lines from any thread and waits for them.</summary>
 Friend Class RecordingLog
-    Private ReadOnly _Lines As New List(Of String)
-
-    Public Sub Add(name As String, Optional text As String = "")
-        SyncLock _Lines
-            _Lines.Add(name & ": " & text)
-            Monitor.PulseAll(_Lines)
-        End SyncLock
-    End Sub
+    Inherits TestEventLog
 
     ''' <summary>The texts of the events called name once there are count of them, waiting up to ms.</summary>
     Public Function WaitFor(name As String, Optional count As Integer = 1, Optional ms As Integer = 5000) As String()
-        Dim deadline = Date.Now.AddMilliseconds(ms)
-        SyncLock _Lines
-            Do
-                Dim found = _Lines.Where(Function(l) l.StartsWith(name & ": ")).Select(Function(l) l.Substring(name.Length + 2)).ToArray()
-                If found.Length >= count Then Return found
-                Dim left = deadline - Date.Now
-                If left <= TimeSpan.Zero Then Throw New TimeoutException(name & " not raised " & count & " times; got: " & String.Join(" | ", _Lines))
-                Monitor.Wait(_Lines, left)
-            Loop
-        End SyncLock
-    End Function
-
-    Public Function Names() As String()
-        SyncLock _Lines
-            Return _Lines.Select(Function(l) l.Substring(0, l.IndexOf(":"c))).ToArray()
-        End SyncLock
+        Return WaitAll(name, count, ms).Cast(Of String)().ToArray()
     End Function
 
     ''' <summary>Logs the recorder's four events.</summary>

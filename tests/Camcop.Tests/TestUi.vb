@@ -63,3 +63,39 @@ Friend Module TestUi
     End Sub
 
 End Module
+
+''' <summary>Records named events, each with a value, from any thread and waits for them.</summary>
+Friend Class TestEventLog
+    Private ReadOnly _Events As New List(Of KeyValuePair(Of String, Object))
+
+    Public Sub Add(name As String, Optional value As Object = "")
+        SyncLock _Events
+            _Events.Add(New KeyValuePair(Of String, Object)(name, value))
+            Threading.Monitor.PulseAll(_Events)
+        End SyncLock
+    End Sub
+
+    ''' <summary>The values of the events called name once there are count of them, waiting up to ms.</summary>
+    Public Function WaitAll(name As String, Optional count As Integer = 1, Optional ms As Integer = 5000) As Object()
+        Dim deadline = Date.Now.AddMilliseconds(ms)
+        SyncLock _Events
+            Do
+                Dim found = _Events.Where(Function(p) p.Key = name).Select(Function(p) p.Value).ToArray()
+                If found.Length >= count Then Return found
+                Dim left = deadline - Date.Now
+                If left <= TimeSpan.Zero Then Throw New TimeoutException(name & " not raised " & count & " times; got: " & String.Join(" | ", _Events.Select(Function(p) p.Key & ": " & p.Value?.ToString())))
+                Threading.Monitor.Wait(_Events, left)
+            Loop
+        End SyncLock
+    End Function
+
+    Public Overridable Function Names() As String()
+        SyncLock _Events
+            Return _Events.Select(Function(p) p.Key).ToArray()
+        End SyncLock
+    End Function
+
+    Public Function Has(name As String) As Boolean
+        Return Names().Contains(name)
+    End Function
+End Class

@@ -4,7 +4,7 @@ Imports System.Threading
 
 ''' <summary>Records a camera's watching, detector image and recording events with their reports.</summary>
 Friend Class WatchingEventLog
-    Private ReadOnly _Events As New List(Of KeyValuePair(Of String, Object))
+    Inherits TestEventLog
 
     Public Sub New(cam As Camera)
         AddHandler cam.CameraWatchingWaiting, Sub(s, e) Add("Waiting", e)
@@ -18,34 +18,9 @@ Friend Class WatchingEventLog
         AddHandler cam.CameraRecordingFinished, Sub(s, e) Add("RecordingFinished", e)
     End Sub
 
-    Private Sub Add(name As String, report As Object)
-        SyncLock _Events
-            _Events.Add(New KeyValuePair(Of String, Object)(name, report))
-            Monitor.PulseAll(_Events)
-        End SyncLock
-    End Sub
-
     ''' <summary>The report of the first event called name, waiting up to ms for it to come.</summary>
     Public Function WaitFor(name As String, Optional ms As Integer = 5000) As Object
-        Dim deadline = Date.Now.AddMilliseconds(ms)
-        SyncLock _Events
-            Do
-                If Has(name) Then Return _Events.First(Function(p) p.Key = name).Value
-                Dim left = deadline - Date.Now
-                If left <= TimeSpan.Zero Then Throw New TimeoutException(name & " not raised; got: " & String.Join(" | ", Names()))
-                Monitor.Wait(_Events, left)
-            Loop
-        End SyncLock
-    End Function
-
-    Public Function Has(name As String) As Boolean
-        Return Names().Contains(name)
-    End Function
-
-    Public Function Names() As String()
-        SyncLock _Events
-            Return _Events.Select(Function(p) p.Key).ToArray()
-        End SyncLock
+        Return WaitAll(name, 1, ms).First()
     End Function
 End Class
 
