@@ -10,7 +10,6 @@ Namespace Vision.Motion
         ReadOnly Property MotionLevel As Single
         ReadOnly Property MotionFrame As AForge.Imaging.UnmanagedImage
         Sub ProcessFrame(image As Bitmap)
-        Sub Reset()
     End Interface
 
     Public Class MotionDetector
@@ -27,10 +26,12 @@ Namespace Vision.Motion
         End Function
     End Class
 
-    ''' <summary>"Static" scene: each frame is compared with the previous one.</summary>
-    Public Class CustomFrameDifferenceDetector : Implements IMotionDetector
+    ''' <summary>
+    ''' What both detectors share: their settings and level, frames read as grey levels, and the
+    ''' start over (level 0) on the first frame or one of a new size.
+    ''' </summary>
+    Public MustInherit Class GreyMotionDetector : Implements IMotionDetector
         Private ReadOnly _Sync As New Object()
-        Private _Previous As Byte()
         Private _Width, _Height As Integer
         Private _Level As Single
 
@@ -54,24 +55,39 @@ Namespace Vision.Motion
             Dim w, h As Integer
             Dim grey As Byte() = MotionMath.Grey(image, w, h)
             SyncLock Me._Sync
-                ' The first frame, or one of a new size, starts over.
-                If (Me._Previous Is Nothing OrElse w <> Me._Width OrElse h <> Me._Height) Then
+                If (w <> Me._Width OrElse h <> Me._Height) Then
+                    Me._Width = w
+                    Me._Height = h
                     Me._Level = 0
+                    StartOver(grey)
                 Else
-                    Me._Level = MotionMath.Level(Me._Previous, grey, w, h, Me.DifferenceThreshold, Me.SuppressNoise, Me.KeepObjectsEdges)
+                    Me._Level = Compare(grey)
                 End If
-                Me._Previous = grey
-                Me._Width = w
-                Me._Height = h
             End SyncLock
         End Sub
 
-        Public Sub Reset() Implements IMotionDetector.Reset
-            SyncLock Me._Sync
-                Me._Previous = Nothing
-                Me._Level = 0
-            End SyncLock
+        ''' <summary>Share of the pixels of grey that differ from reference (see MotionMath.Level).</summary>
+        Protected Function Level(reference As Byte(), grey As Byte()) As Single
+            Return MotionMath.Level(reference, grey, Me._Width, Me._Height, Me.DifferenceThreshold, Me.SuppressNoise, Me.KeepObjectsEdges)
+        End Function
+
+        Protected MustOverride Sub StartOver(grey As Byte())
+        Protected MustOverride Function Compare(grey As Byte()) As Single
+    End Class
+
+    ''' <summary>"Static" scene: each frame is compared with the previous one.</summary>
+    Public Class CustomFrameDifferenceDetector
+        Inherits GreyMotionDetector
+        Private _Previous As Byte()
+
+        Protected Overrides Sub StartOver(grey As Byte())
+            Me._Previous = grey
         End Sub
+
+        Protected Overrides Function Compare(grey As Byte()) As Single
+            Compare = Level(Me._Previous, grey)
+            Me._Previous = grey
+        End Function
     End Class
 
     ''' <summary>
@@ -79,70 +95,39 @@ Namespace Vision.Motion
     ''' frame every MillisecondsPerBackgroundUpdate ms (when above 0), else every
     ''' FramesPerBackgroundUpdate frames (0 or 1 = every frame).
     ''' </summary>
-    Public Class SimpleBackgroundModelingDetector : Implements IMotionDetector
-        Private ReadOnly _Sync As New Object()
+    Public Class SimpleBackgroundModelingDetector
+        Inherits GreyMotionDetector
         Private ReadOnly _Clock As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
         Private _Background As Byte()
-        Private _Width, _Height, _Frames As Integer
+        Private _Frames As Integer
         Private _LastUpdate As Long
-        Private _Level As Single
 
-        Public Property DifferenceThreshold As Integer = 15
-        Public Property SuppressNoise As Boolean = True
-        Public Property KeepObjectsEdges As Boolean = False
         Public Property MillisecondsPerBackgroundUpdate As Integer = 0
         Public Property FramesPerBackgroundUpdate As Integer = 2
 
-        Public ReadOnly Property MotionLevel As Single Implements IMotionDetector.MotionLevel
-            Get
-                Return Me._Level
-            End Get
-        End Property
+        ''' <summary>The frame becomes the background.</summary>
+        Protected Overrides Sub StartOver(grey As Byte())
+            Me._Background = grey
+            Me._Frames = 0
+            Me._LastUpdate = Me._Clock.ElapsedMilliseconds
+        End Sub
 
-        Public ReadOnly Property MotionFrame As AForge.Imaging.UnmanagedImage Implements IMotionDetector.MotionFrame
-            Get
-                Return Nothing
-            End Get
-        End Property
-
-        Public Sub ProcessFrame(image As Bitmap) Implements IMotionDetector.ProcessFrame
-            Dim w, h As Integer
-            Dim grey As Byte() = MotionMath.Grey(image, w, h)
-            SyncLock Me._Sync
-                ' The first frame, or one of a new size, becomes the background.
-                If (Me._Background Is Nothing OrElse w <> Me._Width OrElse h <> Me._Height) Then
-                    Me._Background = grey
-                    Me._Width = w
-                    Me._Height = h
+        Protected Overrides Function Compare(grey As Byte()) As Single
+            Compare = Level(Me._Background, grey)
+            Dim steps As Long = 0
+            Dim ms As Integer = Me.MillisecondsPerBackgroundUpdate
+            If (ms > 0) Then
+                steps = (Me._Clock.ElapsedMilliseconds - Me._LastUpdate) \ ms
+                Me._LastUpdate += steps * ms
+            Else
+                Me._Frames += 1
+                If (Me._Frames >= Me.FramesPerBackgroundUpdate) Then
+                    steps = 1
                     Me._Frames = 0
-                    Me._LastUpdate = Me._Clock.ElapsedMilliseconds
-                    Me._Level = 0
-                    Return
                 End If
-                Me._Level = MotionMath.Level(Me._Background, grey, w, h, Me.DifferenceThreshold, Me.SuppressNoise, Me.KeepObjectsEdges)
-
-                Dim steps As Long = 0
-                Dim ms As Integer = Me.MillisecondsPerBackgroundUpdate
-                If (ms > 0) Then
-                    steps = (Me._Clock.ElapsedMilliseconds - Me._LastUpdate) \ ms
-                    Me._LastUpdate += steps * ms
-                Else
-                    Me._Frames += 1
-                    If (Me._Frames >= Me.FramesPerBackgroundUpdate) Then
-                        steps = 1
-                        Me._Frames = 0
-                    End If
-                End If
-                If (steps > 0) Then MotionMath.Follow(Me._Background, grey, CInt(Math.Min(steps, 255)))
-            End SyncLock
-        End Sub
-
-        Public Sub Reset() Implements IMotionDetector.Reset
-            SyncLock Me._Sync
-                Me._Background = Nothing
-                Me._Level = 0
-            End SyncLock
-        End Sub
+            End If
+            If (steps > 0) Then MotionMath.Follow(Me._Background, grey, CInt(Math.Min(steps, 255)))
+        End Function
     End Class
 
     ''' <summary>Grey conversion, difference and noise suppression shared by the detectors.</summary>
