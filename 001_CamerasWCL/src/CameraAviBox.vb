@@ -18,6 +18,9 @@ Public Class CameraAviBox
 
     Private Sub CameraAviBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
+        ' The player is first shown by NewFrame, on the AVI source's thread; its window is made
+        ' here on the UI thread, or it would belong to that thread and never be painted.
+        Dim h As IntPtr = VSP.Handle
     End Sub
 
     Public Property SelectedAviFile As String

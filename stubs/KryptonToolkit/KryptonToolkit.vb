@@ -254,13 +254,18 @@ Public Class ButtonSpecAny
     End Sub
 End Class
 
-''' <summary>The ButtonSpecs collection: each added spec's button goes into the host control.</summary>
+''' <summary>The ButtonSpecs collection: each added spec's button goes into the host control. Where the
+''' owner allows tooltips, a spec's ToolTipTitle is its button's tooltip, taken when the button's
+''' window is made (after the designer has set both), even while the form is not the active one.</summary>
 Public Class ButtonSpecCollection
     Inherits System.Collections.ObjectModel.Collection(Of ButtonSpecAny)
     Private ReadOnly _Host As Control
+    Private ReadOnly _AllowToolTips As Func(Of Boolean)
+    Private ReadOnly _ToolTip As New ToolTip With {.ShowAlways = True}
 
-    Friend Sub New(host As Control)
+    Friend Sub New(host As Control, allowToolTips As Func(Of Boolean))
         _Host = host
+        _AllowToolTips = allowToolTips
     End Sub
 
     Public Sub AddRange(specs As ButtonSpecAny())
@@ -272,6 +277,7 @@ Public Class ButtonSpecCollection
     Protected Overrides Sub InsertItem(index As Integer, item As ButtonSpecAny)
         MyBase.InsertItem(index, item)
         _Host.Controls.Add(item.Button)
+        AddHandler item.Button.HandleCreated, Sub() If _AllowToolTips() Then _ToolTip.SetToolTip(item.Button, item.ToolTipTitle)
     End Sub
 End Class
 
@@ -287,7 +293,7 @@ Public Class KryptonForm
     Private ReadOnly _Extra As New Label With {.Dock = DockStyle.Right, .AutoSize = True, .TextAlign = ContentAlignment.MiddleRight}
 
     Public Sub New()
-        ButtonSpecs = New ButtonSpecCollection(_Caption)
+        ButtonSpecs = New ButtonSpecCollection(_Caption, Function() AllowButtonSpecToolTips)
         _Caption.Controls.AddRange({_Title, _Extra})
         Controls.Add(_Caption)
         AddHandler TextChanged, Sub() _Title.Text = Text
@@ -378,7 +384,7 @@ Public Class KryptonHeader
     Public Sub New()
         Values = New ContentValues(Me)
         Values.Changed = AddressOf ValuesChanged
-        ButtonSpecs = New ButtonSpecCollection(Me)
+        ButtonSpecs = New ButtonSpecCollection(Me, Function() AllowButtonSpecToolTips)
         ResizeRedraw = True
     End Sub
 
@@ -470,7 +476,7 @@ Public Class KryptonTextBox
     Inherits TextBox
 
     Public Sub New()
-        ButtonSpecs = New ButtonSpecCollection(Me)
+        ButtonSpecs = New ButtonSpecCollection(Me, Function() AllowButtonSpecToolTips)
     End Sub
 
     Public ReadOnly Property ButtonSpecs As ButtonSpecCollection

@@ -218,8 +218,9 @@ Public Class RecordingAviBoxTests
             End Using
             Using frm As New Form, box As New CameraAviBox
                 frm.Controls.Add(box)
-                frm.Show()
+                ' The file is chosen before the box is shown, as the directory and recording pages do.
                 box.SelectedAviFile = file
+                frm.Show()
                 Dim pb = box.Controls("PB"), vsp = DirectCast(box.Controls("VSP"), AForge.Controls.VideoSourcePlayer)
                 Dim tt = DirectCast(GetType(CameraAviBox).GetProperty("TT", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box), ToolTip)
                 Dim tip = tt.GetToolTip(pb)
@@ -227,8 +228,10 @@ Public Class RecordingAviBoxTests
                     Assert.Contains(line, tip)
                 Next
 
-                Dim frames = 0
+                ' Frames come on the source's thread; the player must paint them on the window's thread.
+                Dim frames = 0, paints = 0
                 AddHandler vsp.NewFrame, Sub(s As Object, ByRef img As Bitmap) Interlocked.Increment(frames)
+                AddHandler vsp.Paint, Sub() paints += 1
                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pb, {EventArgs.Empty})
                 Dim watch = Diagnostics.Stopwatch.StartNew(), sawPlayer = False
                 Do Until (sawPlayer AndAlso pb.Visible) OrElse watch.ElapsedMilliseconds > 5000
@@ -239,6 +242,7 @@ Public Class RecordingAviBoxTests
                 Assert.True(sawPlayer, "the player was never shown")
                 Assert.True(pb.Visible AndAlso Not vsp.Visible, "the thumbnail did not come back")
                 Assert.Equal(5, frames)
+                Assert.True(paints >= 3, "No frame was painted; paints: " & paints)
                 Assert.Equal(tip, tt.GetToolTip(pb))
             End Using
         End Using
