@@ -156,6 +156,25 @@ Public Class Camera
 
 #Region " CAMERA RELATED EVENTS "
 
+    ''' <summary>
+    ''' The context of the thread that made this Camera, Nothing where that thread has none.
+    ''' </summary>
+    Private ReadOnly _Context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
+    ''' <summary>
+    ''' Parts raise their events on their own threads (device frames, timers, recorders, watching),
+    ''' and the windows that handle them may only be touched on their own thread. Each event is
+    ''' posted to the context of the thread that made this Camera, in the order it was raised and
+    ''' without making the part wait; it is dropped if this Camera is disposed by then. Where that
+    ''' thread has no context, the event is raised at once.
+    ''' </summary>
+    Private Sub Relay(raise As Action)
+        If _Context Is Nothing Then
+            raise()
+        Else
+            _Context.Post(Sub(state) If Not disposedValue Then raise(), Nothing)
+        End If
+    End Sub
 
     '======================================================================================================================
     ' Infos related events
@@ -166,7 +185,7 @@ Public Class Camera
         ' Every relay passes the part's report object on unchanged but replaces the sender with
         ' this Camera. Host handlers can tell which camera raised the event without knowing its
         ' parts.
-        RaiseEvent CameraRenamed(Me, e)
+        Relay(Sub() RaiseEvent CameraRenamed(Me, e))
     End Sub
 
     '======================================================================================================================
@@ -175,32 +194,32 @@ Public Class Camera
 
     Public Event CameraAborted As EventHandler(Of CameraAbortedReport)
     Private Sub _Device_CameraAborted(sender As Object, e As CameraAbortedReport) Handles _Device.CameraAborted
-        RaiseEvent CameraAborted(Me, e)
+        Relay(Sub() RaiseEvent CameraAborted(Me, e))
     End Sub
 
     Public Event CameraNotRestarted As EventHandler(Of CameraNotRestartedReport)
     Private Sub _Device_CameraNotRestarted(sender As Object, e As CameraNotRestartedReport) Handles _Device.CameraNotRestarted
-        RaiseEvent CameraNotRestarted(Me, e)
+        Relay(Sub() RaiseEvent CameraNotRestarted(Me, e))
     End Sub
 
     Public Event CameraNotStarted As EventHandler(Of CameraNotStartedReport)
     Private Sub _Device_CameraNotStarted(sender As Object, e As CameraNotStartedReport) Handles _Device.CameraNotStarted
-        RaiseEvent CameraNotStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraNotStarted(Me, e))
     End Sub
 
     Public Event CameraNotStopped As EventHandler(Of CameraNotStoppedReport)
     Private Sub _Device_CameraNotStopped(sender As Object, e As CameraNotStoppedReport) Handles _Device.CameraNotStopped
-        RaiseEvent CameraNotStopped(Me, e)
+        Relay(Sub() RaiseEvent CameraNotStopped(Me, e))
     End Sub
 
     Public Event CameraRestarted As EventHandler(Of CameraRestartedReport)
     Private Sub _Device_CameraRestarted(sender As Object, e As CameraRestartedReport) Handles _Device.CameraRestarted
-        RaiseEvent CameraRestarted(Me, e)
+        Relay(Sub() RaiseEvent CameraRestarted(Me, e))
     End Sub
 
     Public Event CameraRestarting As EventHandler(Of CameraRestartingReport)
     Private Sub _Device_CameraRestarting(sender As Object, e As CameraRestartingReport) Handles _Device.CameraRestarting
-        RaiseEvent CameraRestarting(Me, e)
+        Relay(Sub() RaiseEvent CameraRestarting(Me, e))
     End Sub
 
     Public Event CameraSecondWorking As EventHandler(Of EventArgs)
@@ -209,27 +228,27 @@ Public Class Camera
     ''' with plain EventArgs.
     ''' </summary>
     Private Sub _Device_CameraSecondWorkingEllapsed(sender As Object, e As EventArgs) Handles _Device.CameraSecondWorkingEllapsed
-        RaiseEvent CameraSecondWorking(Me, e)
+        Relay(Sub() RaiseEvent CameraSecondWorking(Me, e))
     End Sub
 
     Public Event CameraStarted As EventHandler(Of CameraStartedReport)
     Private Sub _Device_CameraStarted(sender As Object, e As CameraStartedReport) Handles _Device.CameraStarted
-        RaiseEvent CameraStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraStarted(Me, e))
     End Sub
 
     Public Event CameraStarting As EventHandler(Of CameraStartingReport)
     Private Sub _Device_CameraStarting(sender As Object, e As CameraStartingReport) Handles _Device.CameraStarting
-        RaiseEvent CameraStarting(Me, e)
+        Relay(Sub() RaiseEvent CameraStarting(Me, e))
     End Sub
 
     Public Event CameraStopped As EventHandler(Of CameraStoppedReport)
     Private Sub _Device_CameraStopped(sender As Object, e As CameraStoppedReport) Handles _Device.CameraStopped
-        RaiseEvent CameraStopped(Me, e)
+        Relay(Sub() RaiseEvent CameraStopped(Me, e))
     End Sub
 
     Public Event CameraStopping As EventHandler(Of CameraStoppingReport)
     Private Sub _Device_CameraStopping(sender As Object, e As CameraStoppingReport) Handles _Device.CameraStopping
-        RaiseEvent CameraStopping(Me, e)
+        Relay(Sub() RaiseEvent CameraStopping(Me, e))
     End Sub
 
     '======================================================================================================================
@@ -238,42 +257,42 @@ Public Class Camera
 
     Public Event CameraDetectorImageNotSaved As EventHandler(Of CameraDetectorImageNotSavedReport)
     Private Sub _Imaging_CameraDetectorImageNotSaved(sender As Object, e As CameraDetectorImageNotSavedReport) Handles _Imaging.CameraDetectorImageNotSaved
-        RaiseEvent CameraDetectorImageNotSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraDetectorImageNotSaved(Me, e))
     End Sub
 
     Public Event CameraDetectorImageSaved As EventHandler(Of CameraDetectorImageSavedReport)
     Private Sub _Imaging_CameraDetectorImageSaved(sender As Object, e As CameraDetectorImageSavedReport) Handles _Imaging.CameraDetectorImageSaved
-        RaiseEvent CameraDetectorImageSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraDetectorImageSaved(Me, e))
     End Sub
 
     Public Event CameraPeriodicShotsEnded As EventHandler(Of CameraActivityReport)
     Private Sub _Imaging_CameraPeriodicShotsEnded(sender As Object, e As CameraActivityReport) Handles _Imaging.CameraPeriodicShotsEnded
-        RaiseEvent CameraPeriodicShotsEnded(Me, e)
+        Relay(Sub() RaiseEvent CameraPeriodicShotsEnded(Me, e))
     End Sub
 
     Public Event CameraPeriodicShotsStarted As EventHandler(Of CameraActivityReport)
     Private Sub _Imaging_CameraPeriodicShotsStarted(sender As Object, e As CameraActivityReport) Handles _Imaging.CameraPeriodicShotsStarted
-        RaiseEvent CameraPeriodicShotsStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraPeriodicShotsStarted(Me, e))
     End Sub
 
     Public Event CameraSchedulerImageNotSaved As EventHandler(Of CameraSchedulerImageNotSavedReport)
     Private Sub _Imaging_CameraSchedulerImageNotSaved(sender As Object, e As CameraSchedulerImageNotSavedReport) Handles _Imaging.CameraSchedulerImageNotSaved
-        RaiseEvent CameraSchedulerImageNotSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraSchedulerImageNotSaved(Me, e))
     End Sub
 
     Public Event CameraSchedulerImageSaved As EventHandler(Of CameraSchedulerImageSavedReport)
     Private Sub _Imaging_CameraSchedulerImageSaved(sender As Object, e As CameraSchedulerImageSavedReport) Handles _Imaging.CameraSchedulerImageSaved
-        RaiseEvent CameraSchedulerImageSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraSchedulerImageSaved(Me, e))
     End Sub
 
     Public Event CameraUserImageNotSaved As EventHandler(Of CameraUserImageNotSavedReport)
     Private Sub _Imaging_CameraUserImageNotSaved(sender As Object, e As CameraUserImageNotSavedReport) Handles _Imaging.CameraUserImageNotSaved
-        RaiseEvent CameraUserImageNotSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraUserImageNotSaved(Me, e))
     End Sub
 
     Public Event CameraUserImageSaved As EventHandler(Of CameraUserImageSavedReport)
     Private Sub _Imaging_CameraUserImageSaved(sender As Object, e As CameraUserImageSavedReport) Handles _Imaging.CameraUserImageSaved
-        RaiseEvent CameraUserImageSaved(Me, e)
+        Relay(Sub() RaiseEvent CameraUserImageSaved(Me, e))
     End Sub
 
     '======================================================================================================================
@@ -282,37 +301,37 @@ Public Class Camera
 
     Public Event CameraPeriodicRecordsFinished As EventHandler(Of CameraActivityReport)
     Private Sub _Recording_CameraPeriodicRecordsFinished(sender As Object, e As CameraActivityReport) Handles _Recording.CameraPeriodicRecordsFinished
-        RaiseEvent CameraPeriodicRecordsFinished(Me, e)
+        Relay(Sub() RaiseEvent CameraPeriodicRecordsFinished(Me, e))
     End Sub
 
     Public Event CameraPeriodicRecordsScheduled As EventHandler(Of CameraActivityReport)
     Private Sub _Recording_CameraPeriodicRecordsScheduled(sender As Object, e As CameraActivityReport) Handles _Recording.CameraPeriodicRecordsScheduled
-        RaiseEvent CameraPeriodicRecordsScheduled(Me, e)
+        Relay(Sub() RaiseEvent CameraPeriodicRecordsScheduled(Me, e))
     End Sub
 
     Public Event CameraPeriodicRecordsStarted As EventHandler(Of CameraActivityReport)
     Private Sub _Recording_CameraPeriodicRecordsStarted(sender As Object, e As CameraActivityReport) Handles _Recording.CameraPeriodicRecordsStarted
-        RaiseEvent CameraPeriodicRecordsStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraPeriodicRecordsStarted(Me, e))
     End Sub
 
     Public Event CameraRecordingCanceled As EventHandler(Of CameraRecordingCanceledReport)
     Private Sub _Recording_CameraRecordingCanceled(sender As Object, e As CameraRecordingCanceledReport) Handles _Recording.CameraRecordingCanceled
-        RaiseEvent CameraRecordingCanceled(Me, e)
+        Relay(Sub() RaiseEvent CameraRecordingCanceled(Me, e))
     End Sub
 
     Public Event CameraRecordingFinished As EventHandler(Of CameraRecordingFinishedReport)
     Private Sub _Recording_CameraRecordingFinished(sender As Object, e As CameraRecordingFinishedReport) Handles _Recording.CameraRecordingFinished
-        RaiseEvent CameraRecordingFinished(Me, e)
+        Relay(Sub() RaiseEvent CameraRecordingFinished(Me, e))
     End Sub
 
     Public Event CameraRecordingNotStarted As EventHandler(Of CameraRecordingNotStartedReport)
     Private Sub _Recording_CameraRecordingNotStarted(sender As Object, e As CameraRecordingNotStartedReport) Handles _Recording.CameraRecordingNotStarted
-        RaiseEvent CameraRecordingNotStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraRecordingNotStarted(Me, e))
     End Sub
 
     Public Event CameraRecordingStarted As EventHandler(Of CameraRecordingStartedReport)
     Private Sub _Recording_CameraRecordingStarted(sender As Object, e As CameraRecordingStartedReport) Handles _Recording.CameraRecordingStarted
-        RaiseEvent CameraRecordingStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraRecordingStarted(Me, e))
     End Sub
 
     '======================================================================================================================
@@ -321,32 +340,32 @@ Public Class Camera
 
     Public Event CameraWatchingMotionAppeared As EventHandler(Of CameraWatchingMotionAppearedReport)
     Private Sub _Watching_CameraWatchingMotionAppeared(sender As Object, e As CameraWatchingMotionAppearedReport) Handles _Watching.CameraWatchingMotionAppeared
-        RaiseEvent CameraWatchingMotionAppeared(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingMotionAppeared(Me, e))
     End Sub
 
     Public Event CameraWatchingMotionDisappeared As EventHandler(Of CameraWatchingMotionDisappearedReport)
     Private Sub _Watching_CameraWatchingMotionDisappeared(sender As Object, e As CameraWatchingMotionDisappearedReport) Handles _Watching.CameraWatchingMotionDisappeared
-        RaiseEvent CameraWatchingMotionDisappeared(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingMotionDisappeared(Me, e))
     End Sub
 
     Public Event CameraWatchingNotWaiting As EventHandler(Of CameraWatchingNotWaitingReport)
     Private Sub _Watching_CameraWatchingNotWaiting(sender As Object, e As CameraWatchingNotWaitingReport) Handles _Watching.CameraWatchingNotWaiting
-        RaiseEvent CameraWatchingNotWaiting(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingNotWaiting(Me, e))
     End Sub
 
     Public Event CameraWatchingStarted As EventHandler(Of CameraWatchingStartedReport)
     Private Sub _Watching_CameraWatchingStarted(sender As Object, e As CameraWatchingStartedReport) Handles _Watching.CameraWatchingStarted
-        RaiseEvent CameraWatchingStarted(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingStarted(Me, e))
     End Sub
 
     Public Event CameraWatchingStopped As EventHandler(Of CameraWatchingStoppedReport)
     Private Sub _Watching_CameraWatchingStopped(sender As Object, e As CameraWatchingStoppedReport) Handles _Watching.CameraWatchingStopped
-        RaiseEvent CameraWatchingStopped(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingStopped(Me, e))
     End Sub
 
     Public Event CameraWatchingWaiting As EventHandler(Of CameraWatchingWaitingReport)
     Private Sub _Watching_CameraWatchingWaiting(sender As Object, e As CameraWatchingWaitingReport) Handles _Watching.CameraWatchingWaiting
-        RaiseEvent CameraWatchingWaiting(Me, e)
+        Relay(Sub() RaiseEvent CameraWatchingWaiting(Me, e))
     End Sub
 
 #End Region

@@ -6,9 +6,6 @@ Public Class CameraViewPanel
 
     Private Sub CameraViewPanel_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         Control.CheckForIllegalCrossThreadCalls = False
-        ' The player is first shown by CameraStarted, on the device's thread; its window is made
-        ' here on the UI thread, or it would belong to that thread and never be painted.
-        Dim h As IntPtr = VSP.Handle
     End Sub
 
 

@@ -34,8 +34,13 @@ Friend Class DeviceEventLog
 End Class
 
 Friend Module DeviceRun
-    ''' <summary>Runs test on a new camera with its event log, then disposes it and deletes its folder.</summary>
-    Sub WithCamera(type As CameraType, id As String, test As Action(Of Camera, DeviceEventLog))
+    ''' <summary>
+    ''' Runs test on a new camera with its event log, then disposes it and deletes its folder. The
+    ''' camera is made with context as this thread's synchronization context, in place of xunit's:
+    ''' with Nothing, the Camera raises its events at once on its parts' threads.
+    ''' </summary>
+    Sub WithCamera(type As CameraType, id As String, test As Action(Of Camera, DeviceEventLog), Optional context As SynchronizationContext = Nothing)
+        SynchronizationContext.SetSynchronizationContext(context)
         Dim cam As New Camera(type, id)
         Dim folder = cam.Directory.CameraFolderPath
         Try
@@ -173,6 +178,24 @@ Public Class DeviceErrorTests
                            Assert.True(watch.ElapsedMilliseconds < 3000)
                            Assert.DoesNotContain("Aborted", log.Names())
                        End Sub)
+        End Using
+    End Sub
+End Class
+
+Public Class DeviceThreadTests
+    <Fact> Public Sub EventsAreHandledOnTheThreadThatMadeTheCamera()
+        Using srv As New TestMjpegServer()
+            ' The camera is made on this thread with a window message loop, pumped below.
+            WithCamera(CameraType.MjpegCamera, srv.Url("cam"),
+                       Sub(cam, log)
+                           Dim started As Thread = Nothing, second As Thread = Nothing
+                           AddHandler cam.CameraStarted, Sub() started = Thread.CurrentThread
+                           AddHandler cam.CameraSecondWorking, Sub() second = Thread.CurrentThread
+                           cam.Device.Start()
+                           Assert.True(Pump(Function() started IsNot Nothing AndAlso second IsNot Nothing), "CameraStarted or CameraSecondWorking not raised.")
+                           Assert.Same(Thread.CurrentThread, started)
+                           Assert.Same(Thread.CurrentThread, second)
+                       End Sub, New WindowsFormsSynchronizationContext())
         End Using
     End Sub
 End Class

@@ -65,6 +65,8 @@ Friend Module RecordingRun
     End Function
 
     Function LocalCamera() As Camera
+        ' xunit gives the test's thread a synchronization context; without one, the Camera raises its events at once on its parts' threads.
+        SynchronizationContext.SetSynchronizationContext(Nothing)
         Return New Camera(New LocalCameraInfos(LocalMoniker()))
     End Function
 
@@ -146,6 +148,7 @@ Public Class RecordingCameraTests
 
     <Fact> Public Sub UserStartStopAndCancelRaiseTheirEventsAndWriteTheVideo()
         Using srv As New TestMjpegServer()
+            SynchronizationContext.SetSynchronizationContext(Nothing) ' as in LocalCamera
             WithRunningCamera(New Camera(CameraType.MjpegCamera, srv.Url("cam")),
                 Sub(cam)
                     Dim log As New RecordingLog

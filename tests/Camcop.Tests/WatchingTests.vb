@@ -67,6 +67,8 @@ Friend Module WatchingRun
     Sub WithWatchedCamera(test As Action(Of Camera, TestMjpegServer, WatchingEventLog))
         Using srv As New TestMjpegServer()
             srv.Frame = Scene(20)
+            ' xunit gives the test's thread a synchronization context; without one, the Camera raises its events at once on its parts' threads.
+            SynchronizationContext.SetSynchronizationContext(Nothing)
             Dim cam As New Camera(CameraType.MjpegCamera, srv.Url("cam"))
             Dim folder = cam.Directory.CameraFolderPath
             Dim started As New ManualResetEventSlim()
