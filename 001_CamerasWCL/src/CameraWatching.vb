@@ -490,9 +490,12 @@ Public Class CameraWatching : Implements IDisposable
 
     ' IDisposable
     Protected Overridable Sub Dispose(disposing As Boolean)
-        ' Repeated calls do nothing; the worker is asked to cancel before it is disposed.
+        ' Repeated calls do nothing; the worker is asked to cancel before it is disposed. The
+        ' video source is let go first, so its frames and its end no longer reach this watching.
         If Not Me.disposedValue Then
             If disposing Then
+                RemoveHandler Me._VideoSource.NewFrame, AddressOf _VideoSource_NewFrame
+                Me._VideoSource = Nothing
                 Me._BackWorker.CancelAsync()
                 Me._BackWorker.Dispose()
                 Me._BackWorker = Nothing

@@ -231,6 +231,23 @@ Public Class WatchingRulesTests
                           End Sub)
     End Sub
 
+    <Fact> Public Sub DisposeWhileWatchingLetsTheStreamEndReachItsOtherListeners()
+        Using srv As New TestMjpegServer()
+            WithCamera(CameraType.MjpegCamera, srv.Url("cam"),
+                       Sub(cam, log)
+                           cam.Device.Start()
+                           log.WaitFor("Started")
+                           cam.Watching.Start()
+                           ' The camera page's player also listens to the stream's end, after the camera's parts.
+                           Dim finished = False
+                           AddHandler cam.Infos.VideoSource.PlayingFinished, Sub() finished = True
+                           ' As Shutdown does: the watching is disposed before the stream stops.
+                           cam.Dispose()
+                           Assert.True(finished, "The stream's end broke in the disposed watching.")
+                       End Sub)
+        End Using
+    End Sub
+
     <Fact> Public Sub StopWhileWaitingRaisesNotWaitingAndNeverStarts()
         WithWatchedCamera(Sub(cam, srv, log)
                               Dim startat = Now.TimeOfDay + TimeSpan.FromMilliseconds(500)
