@@ -38,7 +38,7 @@ Public Class VideoRecorder
     Private _LastError As Exception
 
     Private _VideoTime As TimeSpan = Nothing
-    Private _StartTime As TimeSpan = Nothing
+    Private _StartTime As Date = Nothing
 
     Private _Area As Rectangle = Nothing
 
@@ -154,7 +154,7 @@ Public Class VideoRecorder
                     AddHandler _VideoSource.NewFrame, AddressOf _VideoSource_NewFrameTimed
                 End If
 
-                _StartTime = Now.TimeOfDay.Exact
+                _StartTime = Today + Now.TimeOfDay.Exact
                 _VideoTime = videotime
 
                 _BackWorker.RunWorkerAsync()
@@ -164,6 +164,10 @@ Public Class VideoRecorder
                 ' Failures are reported only through LastError and RecordingNotStarted.
                 _LastError = ex
                 _IsRecording = False
+                If _AviWriter IsNot Nothing Then
+                    _AviWriter.Dispose()
+                    _AviWriter = Nothing
+                End If
                 RaiseEvent RecordingNotStarted(Me, Nothing)
             End Try
         End If
@@ -195,11 +199,14 @@ Public Class VideoRecorder
         Dim vResultFrame As Bitmap
         If _Area <> Nothing Then
             vResultFrame = vFrame.Clone(_Area, vFrame.PixelFormat)
+            vFrame.Dispose()
         Else
             vResultFrame = vFrame
         End If
 
-        _Frames.Enqueue(vResultFrame)
+        SyncLock _Frames
+            _Frames.Enqueue(vResultFrame)
+        End SyncLock
     End Sub
 
     Private Sub _VideoSource_NewFrameTimed(sender As Object, eventArgs As NewFrameEventArgs)
@@ -208,15 +215,18 @@ Public Class VideoRecorder
         Dim vResultFrame As Bitmap
         If _Area <> Nothing Then
             vResultFrame = vFrame.Clone(_Area, vFrame.PixelFormat)
+            vFrame.Dispose()
         Else
             vResultFrame = vFrame
         End If
 
-        _Frames.Enqueue(vResultFrame)
+        SyncLock _Frames
+            _Frames.Enqueue(vResultFrame)
+        End SyncLock
 
         ' Checked on each frame. A 10 s clip started at 12:00:00 stops on the first frame at or
         ' after 12:00:11.
-        If Now.TimeOfDay >= _StartTime.Exact + _VideoTime + TimeSpan.FromSeconds(1) Then
+        If Now >= _StartTime + _VideoTime + TimeSpan.FromSeconds(1) Then
             [Stop]()
         End If
     End Sub
@@ -242,15 +252,23 @@ Public Class VideoRecorder
             If _Stop Then Exit While
 
             If _Frames.Count > 0 Then
-                Dim vBitmap As Bitmap = _Frames.Dequeue()
+                Dim vBitmap As Bitmap
+                SyncLock _Frames
+                    vBitmap = _Frames.Dequeue()
+                End SyncLock
                 _AviWriter.AddFrame(vBitmap)
+                vBitmap.Dispose()
             End If
         End While
 
         ' Frames queued before Stop or Cancel are still written after the loop exits.
-        While _Frames.Count > 0
-            _AviWriter.AddFrame(_Frames.Dequeue)
-        End While
+        SyncLock _Frames
+            While _Frames.Count > 0
+                Using vBitmap As Bitmap = _Frames.Dequeue
+                    _AviWriter.AddFrame(vBitmap)
+                End Using
+            End While
+        End SyncLock
     End Sub
 
     Private Sub _BackWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackWorker.RunWorkerCompleted
@@ -263,7 +281,9 @@ Public Class VideoRecorder
         _AviWriter.Dispose()
         _AviWriter = Nothing
 
-        If _Cancel Then
+        ' A failed write is ended as a cancel, with its error in LastError.
+        If e.Error IsNot Nothing Then _LastError = e.Error
+        If _Cancel OrElse e.Error IsNot Nothing Then
             File.Delete(_VideoTempFile)
             RaiseEvent RecordingCanceled(Me, Nothing)
         Else
