@@ -37,10 +37,10 @@ Public Class CameraDirectory
         _CameraInfos = infos
         CheckUpdate()
 
-        ' Writes empty report and note lists to today's files each time an instance is
-        ' constructed.
-        PersistingUtilities.PersistData(New List(Of CameraReport), ReportsFilePath)
-        PersistingUtilities.PersistData(New List(Of CameraNote), NotesFilePath)
+        ' Writes empty report and note lists to today's files where they do not exist yet, so
+        ' what was saved earlier today is kept.
+        If Not IO.File.Exists(ReportsFilePath) Then PersistingUtilities.PersistData(New List(Of CameraReport), ReportsFilePath)
+        If Not IO.File.Exists(NotesFilePath) Then PersistingUtilities.PersistData(New List(Of CameraNote), NotesFilePath)
         PersistingUtilities.PersistData(_CameraInfos, InfosFilePath)
 
     End Sub

@@ -288,9 +288,11 @@ Public Class CameraRecording
         ' Repeated calls do nothing, because the flag is set after the first call.
         If Not Me.disposedValue Then
             If disposing Then
+                ' The schedule ends first, so no scheduled start reaches a disposed recorder.
                 ' Each recorder is stopped before it is disposed. Afterwards the fields are
                 ' Nothing, so recording methods and the Is*Recording properties must not be called
                 ' on a disposed instance.
+                _PSR.Dispose()
                 _UserRecorder.Stop()
                 _UserRecorder.Dispose()
                 _UserRecorder = Nothing

@@ -67,9 +67,9 @@ Public Class CameraReporting
         _CR = rec
         _CW = wat
 
-        ' Both lists start empty; nothing is read back from the report or note files here.
-        _ReportsList = New List(Of CameraReport)
-        _NotesList = New List(Of CameraNote)
+        ' Both lists start from today's report and note files, which the directory has made.
+        _ReportsList = CType(PersistingUtilities.LoadData(_CD.ReportsFilePath), List(Of CameraReport))
+        _NotesList = CType(PersistingUtilities.LoadData(_CD.NotesFilePath), List(Of CameraNote))
     End Sub
 
 
@@ -84,6 +84,14 @@ Public Class CameraReporting
                 ' Persist all:
                 PersistingUtilities.PersistData(_ReportsList, _CD.ReportsFilePath)
                 PersistingUtilities.PersistData(_NotesList, _CD.NotesFilePath)
+
+                ' Detach from the components, so a report raised after this finds no Nothing list:
+                _CInf = Nothing
+                _CDev = Nothing
+                _CD = Nothing
+                _CI = Nothing
+                _CR = Nothing
+                _CW = Nothing
 
                 ' Clear and nullify all variables:
                 _ReportsList.Clear()

@@ -15,6 +15,8 @@ Public Class PeriodicRecordsScheduler
     End Sub
 
     Private WithEvents _Timer As Timer
+    ' Stop and the tick handlers run one at a time, so no tick restarts the timer after Stop.
+    Private ReadOnly _Lock As New Object
 
     Private _StartAt As TimeSpan
     Private _EndAt As TimeSpan
@@ -63,16 +65,18 @@ Public Class PeriodicRecordsScheduler
     End Sub
 
     Public Sub [Stop]()
-        If _IsScheduling Then
-            _Timer.Stop()
-            RemoveHandler _Timer.Elapsed, AddressOf PeriodsStart
-            RemoveHandler _Timer.Elapsed, AddressOf IntervalStart
-            RemoveHandler _Timer.Elapsed, AddressOf IntervalEnd
-            _IsScheduling = False
+        SyncLock _Lock
+            If _IsScheduling Then
+                _Timer.Stop()
+                RemoveHandler _Timer.Elapsed, AddressOf PeriodsStart
+                RemoveHandler _Timer.Elapsed, AddressOf IntervalStart
+                RemoveHandler _Timer.Elapsed, AddressOf IntervalEnd
+                _IsScheduling = False
 
-            RaiseEvent PeriodicRecordsFinished(Me, Nothing)
+                RaiseEvent PeriodicRecordsFinished(Me, Nothing)
 
-        End If
+            End If
+        End SyncLock
     End Sub
 
     ''' <summary>
@@ -80,48 +84,60 @@ Public Class PeriodicRecordsScheduler
     ''' request at 08:05, an end at 08:06, a start at 08:11 and an end at 08:12.
     ''' </summary>
     Private Sub PeriodsStart(sender As Object, e As ElapsedEventArgs)
-        If Now.TimeOfDay >= _StartAt Then
-            RemoveHandler _Timer.Elapsed, AddressOf PeriodsStart
+        SyncLock _Lock
+            ' A tick that waited for Stop does nothing.
+            If Not _IsScheduling Then Return
+            If Now.TimeOfDay >= _StartAt Then
+                RemoveHandler _Timer.Elapsed, AddressOf PeriodsStart
+                AddHandler _Timer.Elapsed, AddressOf IntervalStart
+
+                ' Stop and Start restart the countdown so the new interval counts from this tick.
+                _Timer.Stop()
+                _Timer.Interval = _Period.TotalMilliseconds
+                _Timer.Start()
+
+                RaiseEvent PeriodicRecordsStarted(Me, Nothing)
+            End If
+        End SyncLock
+    End Sub
+
+    Private Sub IntervalStart(sender As Object, e As ElapsedEventArgs)
+        SyncLock _Lock
+            ' A tick that waited for Stop does nothing.
+            If Not _IsScheduling Then Return
+            RemoveHandler _Timer.Elapsed, AddressOf IntervalStart
+            AddHandler _Timer.Elapsed, AddressOf IntervalEnd
+
+            _Timer.Stop()
+            _Timer.Interval = _Interval.TotalMilliseconds
+            _Timer.Start()
+
+            RaiseEvent PeriodicRecordStartRequired(Me, Nothing)
+        End SyncLock
+    End Sub
+
+    Private Sub IntervalEnd(sender As Object, e As ElapsedEventArgs)
+        SyncLock _Lock
+            ' A tick that waited for Stop does nothing.
+            If Not _IsScheduling Then Return
+            RemoveHandler _Timer.Elapsed, AddressOf IntervalEnd
             AddHandler _Timer.Elapsed, AddressOf IntervalStart
 
-            ' Stop and Start restart the countdown so the new interval counts from this tick.
             _Timer.Stop()
             _Timer.Interval = _Period.TotalMilliseconds
             _Timer.Start()
 
-            RaiseEvent PeriodicRecordsStarted(Me, Nothing)
-        End If
-    End Sub
+            RaiseEvent PeriodicRecordEndRequired(Me, Nothing)
 
-    Private Sub IntervalStart(sender As Object, e As ElapsedEventArgs)
-        RemoveHandler _Timer.Elapsed, AddressOf IntervalStart
-        AddHandler _Timer.Elapsed, AddressOf IntervalEnd
-
-        _Timer.Stop()
-        _Timer.Interval = _Interval.TotalMilliseconds
-        _Timer.Start()
-
-        RaiseEvent PeriodicRecordStartRequired(Me, Nothing)
-    End Sub
-
-    Private Sub IntervalEnd(sender As Object, e As ElapsedEventArgs)
-        RemoveHandler _Timer.Elapsed, AddressOf IntervalEnd
-        AddHandler _Timer.Elapsed, AddressOf IntervalStart
-
-        _Timer.Stop()
-        _Timer.Interval = _Period.TotalMilliseconds
-        _Timer.Start()
-
-        RaiseEvent PeriodicRecordEndRequired(Me, Nothing)
-
-        ' Stops if the next start would fall at or after the end time, so no recording begins past
-        ' it. With the end at 08:10, the end request at 08:06 sees 08:11 and finishes.
-        ' PeriodicRecordEndRequired always comes before PeriodicRecordsFinished.
-        If _EndAt <> Nothing Then
-            If Now.TimeOfDay + _Period >= _EndAt Then
-                Me.[Stop]()
+            ' Stops if the next start would fall at or after the end time, so no recording begins past
+            ' it. With the end at 08:10, the end request at 08:06 sees 08:11 and finishes.
+            ' PeriodicRecordEndRequired always comes before PeriodicRecordsFinished.
+            If _EndAt <> Nothing Then
+                If Now.TimeOfDay + _Period >= _EndAt Then
+                    Me.[Stop]()
+                End If
             End If
-        End If
+        End SyncLock
     End Sub
 
 

@@ -200,6 +200,11 @@ Public Class RecordingCameraTests
                     Assert.Matches("^S\d{10}\.avi$", Path.GetFileName(f(1)))
                     Assert.Equal(New Size(640, 480), New AviFileInfos(f(1)).FrameSize)
                 Next
+
+                ' Disposing the camera ends a schedule that is still running.
+                cam.Recording.StartScheduledRecording(TimeSpan.FromSeconds(1), TimeSpan.FromSeconds(1))
+                cam.Dispose()
+                log.WaitFor("PeriodsFinished", 2)
             End Sub)
     End Sub
 
