@@ -246,7 +246,8 @@ Public Class CameraWatching : Implements IDisposable
     Private Sub TimerEndSecondElapsed(sender As Object, e As ElapsedEventArgs)
         Dim actuallytime As TimeSpan = Now.TimeOfDay
 
-        If (actuallytime >= Me._EndAt) Then
+        ' An end earlier in the day than the start is the next day's, as in 22:00 to 06:00.
+        If (actuallytime >= Me._EndAt AndAlso (Me._EndAt > Me._StartAt OrElse actuallytime < Me._StartAt)) Then
             RemoveHandler Me._Timer.Elapsed, AddressOf TimerEndSecondElapsed
 
             Me._Timer.Stop()
@@ -260,7 +261,9 @@ Public Class CameraWatching : Implements IDisposable
             Me.SetDetection()
 
             ' The queue must exist before RunWorkerAsync, because DoWork reads it at once;
-            ' RunWorkerCompleted sets it back to Nothing.
+            ' RunWorkerCompleted sets it back to Nothing. A worker still ending an earlier run is
+            ' left to end alone, with its own queue, and a new one runs this one.
+            If Me._BackWorker.IsBusy Then Me._BackWorker = New BackgroundWorker With {.WorkerSupportsCancellation = True}
             Me._FramesQueue = New Queue(Of Bitmap)()
             Me._BackWorker.RunWorkerAsync()
             AddHandler Me._VideoSource.NewFrame, AddressOf _VideoSource_NewFrame
@@ -360,7 +363,9 @@ Public Class CameraWatching : Implements IDisposable
     Private Sub _VideoSource_NewFrame(sender As Object, eventArgs As AForge.Video.NewFrameEventArgs)
         ' AForge reuses the source bitmap after this handler returns, so a copy is queued for
         ' the worker thread to process later.
-        Me._FramesQueue.Enqueue(DirectCast(Image.Clone(eventArgs.Frame), Bitmap))
+        SyncLock Me._FramesQueue
+            Me._FramesQueue.Enqueue(DirectCast(Image.Clone(eventArgs.Frame), Bitmap))
+        End SyncLock
 
         ' While motion lasts, every incoming frame saves a snapshot when the reaction includes
         ' images.
@@ -376,9 +381,16 @@ Public Class CameraWatching : Implements IDisposable
     ''' on this worker thread, so their handlers run here too.
     ''' </summary>
     Private Sub _BackWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles _BackWorker.DoWork
-        While (Not Me._BackWorker.CancellationPending)
-            If (Me._FramesQueue.Count > 0) Then
-                Dim motionvalue As Double = Me._MotionDetector.ProcessFrame(Me._FramesQueue.Dequeue())
+        Dim worker As BackgroundWorker = DirectCast(sender, BackgroundWorker)
+        Dim frames As Queue(Of Bitmap) = Me._FramesQueue
+        While (Not worker.CancellationPending)
+            If (frames.Count > 0) Then
+                Dim frame As Bitmap
+                SyncLock frames
+                    frame = frames.Dequeue()
+                End SyncLock
+                Dim motionvalue As Double = Me._MotionDetector.ProcessFrame(frame)
+                frame.Dispose()
 
                 ' Events fire only on a change of state. With the default amount 0.1, a level
                 ' of 0.12 raises Appeared once, further frames above 0.1 raise nothing, and a
@@ -402,7 +414,12 @@ Public Class CameraWatching : Implements IDisposable
     ''' Runs after cancellation; a later Start builds a fresh queue.
     ''' </summary>
     Private Sub _BackWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackWorker.RunWorkerCompleted
-        Me._FramesQueue.Clear()
+        SyncLock Me._FramesQueue
+            For Each frame As Bitmap In Me._FramesQueue
+                frame.Dispose()
+            Next
+            Me._FramesQueue.Clear()
+        End SyncLock
         Me._FramesQueue = Nothing
     End Sub
 

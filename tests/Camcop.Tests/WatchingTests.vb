@@ -186,6 +186,7 @@ Public Class WatchingJobsTests
         WithWatchedCamera(Sub(cam, srv, log)
                               Dim reportsFile = cam.Directory.ReportsFilePath
                               Dim notesFile = cam.Directory.NotesFilePath
+                              Dim infosFile = cam.Directory.InfosFilePath
                               Assert.StartsWith(CameraDirectory.TodayPath, reportsFile)
                               cam.Watching.Start()
                               cam.Watching.Stop()
@@ -197,6 +198,10 @@ Public Class WatchingJobsTests
                               Assert.Contains(reports, Function(r) TypeOf r Is CameraWatchingStoppedReport)
                               Dim notes = DirectCast(PersistingUtilities.LoadData(notesFile), List(Of CameraNote))
                               Assert.Equal("seen", Assert.Single(notes).Details)
+                              ' The same camera made again today starts from what was saved.
+                              Using again As New Camera(DirectCast(PersistingUtilities.LoadData(infosFile), ICameraInfos))
+                                  Assert.Equal("seen", Assert.Single(again.Reporting.NotesList).Details)
+                              End Using
                           End Sub)
     End Sub
 
@@ -246,6 +251,26 @@ Public Class WatchingRulesTests
                            Assert.True(finished, "The stream's end broke in the disposed watching.")
                        End Sub)
         End Using
+    End Sub
+
+    <Fact> Public Sub AnEndEarlierInTheDayThanTheStartIsTheNextDays()
+        WithWatchedCamera(Sub(cam, srv, log)
+                              Dim startat = Now.TimeOfDay
+                              cam.Watching.Start(startat, startat - TimeSpan.FromHours(1))
+                              log.WaitFor("Started", 3000)
+                              Thread.Sleep(2000)
+                              Assert.True(cam.Watching.IsRunning)
+                          End Sub)
+    End Sub
+
+    <Fact> Public Sub StartRightAfterStopWatchesAgain()
+        WithWatchedCamera(Sub(cam, srv, log)
+                              cam.Watching.Start()
+                              cam.Watching.Stop()
+                              cam.Watching.Start()
+                              Thread.Sleep(500)
+                              MoveUntil(srv, log, "Appeared")
+                          End Sub)
     End Sub
 
     <Fact> Public Sub StopWhileWaitingRaisesNotWaitingAndNeverStarts()
