@@ -120,7 +120,7 @@ Public Module WebCamerasUtilities
     ''' </summary>
     ''' <param name="url">The Url For Camera to use to connect to the device</param>
     ''' <returns>The Device name of the device</returns>
-    ''' <remarks>This function extracts the part of the Url found between the first "/" following "://" and the next "/"</remarks>
+    ''' <remarks>This function extracts the part of the Url found between the first "/" following "://" and the next "/" or the end</remarks>
     Public Function WebCamDeviceName(ByVal url As String) As String
         Dim res As String = ""
 
@@ -128,7 +128,10 @@ Public Module WebCamerasUtilities
 
         iDeviceStart = url.IndexOf("://") + 3
         iDeviceEnd = url.IndexOf("/", iDeviceStart)
+        ' With no path the name is empty; a single segment runs to the end of the url.
+        If iDeviceEnd < 0 Then Return res
         iDeviceEnd2 = url.IndexOf("/", iDeviceEnd + 1)
+        If iDeviceEnd2 < 0 Then iDeviceEnd2 = url.Length
 
         res = url.Substring(iDeviceEnd + 1, iDeviceEnd2 - iDeviceEnd - 1)
 

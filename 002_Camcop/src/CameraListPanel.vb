@@ -164,18 +164,12 @@ Public Class CameraListPanel
         Dim url As String = InputBox("Camera URL:", title, "http://")
         If url = "" Then Return
 
-        Dim ci As ICameraInfos = Nothing
-        Try
-            If sender Is HeaderTSMI_AddJpeg Then
-                ci = New JpegCameraInfos(url)
-            Else
-                ci = New MjpegCameraInfos(url)
-            End If
-        Catch ex As ArgumentOutOfRangeException
-            ' WebCamDeviceName takes the device name between the first two "/" after the host.
-            KryptonMessageBox.Show("The URL must name the device after the host, as in http://host/device/video.", title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Return
-        End Try
+        Dim ci As ICameraInfos
+        If sender Is HeaderTSMI_AddJpeg Then
+            ci = New JpegCameraInfos(url)
+        Else
+            ci = New MjpegCameraInfos(url)
+        End If
         AddCamera(ci)
     End Sub
 

@@ -256,13 +256,6 @@ Public Class CamcopListRulesTests
         Assert.Null(Part(Of CameraPanel)(f, "CP").SelectedCamera)
     End Sub
 
-    <Fact> Public Sub UrlWithoutDeviceNameIsRefusedWithAWarning()
-        Dim f = Open()
-        Dim asked = Answering(Sub() Click(f, "CHP.CSP.CLP.HeaderTSMI_AddMjpeg"), "OK|http://127.0.0.1/video", "OK")
-        Assert.Equal({"Mjpeg Web Camera", "Mjpeg Web Camera"}, asked)
-        Assert.Equal(0, Part(Of ListBox)(f, "CHP.CSP.CLP.CameraList_KLB").Items.Count)
-    End Sub
-
     <Fact> Public Sub ReloadGivesBackTheSavedList()
         Dim saved As New MjpegCameraInfos("http://127.0.0.1:1/cam/video.cgi") With {.Login = "bob", .Password = "secret"}
         WriteList(saved)

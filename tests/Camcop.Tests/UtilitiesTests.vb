@@ -21,7 +21,8 @@ Public Class WebCamerasUtilitiesTests
 
     <Fact> Public Sub DeviceNameIsFirstPathSegment()
         Assert.Equal("axis-cgi", WebCamDeviceName("http://127.0.0.1:8080/axis-cgi/mjpg/video.cgi"))
-        Assert.Throws(Of ArgumentOutOfRangeException)(Function() WebCamDeviceName("http://127.0.0.1/video"))
+        Assert.Equal("video", WebCamDeviceName("http://127.0.0.1/video"))
+        Assert.Equal("", WebCamDeviceName("http://127.0.0.1:8080"))
     End Sub
 
 End Class
