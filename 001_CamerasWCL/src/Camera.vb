@@ -395,8 +395,8 @@ Public Class Camera
                 Watching.Dispose()
                 ' The device is cast to the class that pairs with the infos class, so this works
                 ' only while the two stay paired as the constructors build them. The device is
-                ' released before its infos. An infos of any other class, and its device, are left
-                ' undisposed. _Directory is only dropped, not disposed.
+                ' released before its infos. With an infos of any other class, only its device is
+                ' disposed. _Directory is only dropped, not disposed.
                 If TypeOf _Infos Is LocalCameraInfos Then
                     CType(_Device, LocalCameraDevice).Dispose()
                     CType(_Infos, LocalCameraInfos).Dispose()
@@ -406,6 +406,8 @@ Public Class Camera
                 ElseIf TypeOf _Infos Is MjpegCameraInfos Then
                     CType(_Device, MjpegCameraDevice).Dispose()
                     CType(_Infos, MjpegCameraInfos).Dispose()
+                ElseIf TypeOf _Device Is IDisposable Then
+                    CType(_Device, IDisposable).Dispose()
                 End If
                 ' Removes directory reference
                 _Directory = Nothing

@@ -136,6 +136,7 @@ Public Class CameraImaging
                 ' event is raised.
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                imgcrop.Dispose()
                 RaiseEvent CameraUserImageSaved(Me, New CameraUserImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -157,6 +158,7 @@ Public Class CameraImaging
                 Dim frame As Bitmap = _CamDevice.CurrentFrame
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                imgcrop.Dispose()
                 RaiseEvent CameraSchedulerImageSaved(Me, New CameraSchedulerImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -178,6 +180,7 @@ Public Class CameraImaging
                 Dim frame As Bitmap = _CamDevice.CurrentFrame
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                imgcrop.Dispose()
                 RaiseEvent CameraDetectorImageSaved(Me, New CameraDetectorImageSavedReport(fullpath))
 
             Catch ex As Exception

@@ -134,7 +134,7 @@ Public Module Extensions
     ''' <param name="precision">The number of digits to be considered after the point, default is 2</param>
     ''' <returns>The string value of the FPS</returns>
     <Runtime.CompilerServices.Extension> Public Function FPSString(dvalue As Double, Optional precision As Integer = 2) As String
-        Return Math.Round(dvalue, precision).ToString("0.00") & " FPS"
+        Return Math.Round(dvalue, precision).ToString("F" & precision) & " FPS"
     End Function
 
     ''' <summary>
@@ -147,13 +147,13 @@ Public Module Extensions
         Dim result As String = ""
 
         If (dvalue >= 1073741824) Then
-            result = Math.Round(dvalue / 1073741824, precision).ToString("0.00") & " G/S"
+            result = Math.Round(dvalue / 1073741824, precision).ToString("F" & precision) & " G/S"
         ElseIf (dvalue >= 1048576 AndAlso dvalue < 1073741824) Then
-            result = Math.Round(dvalue / 1048576, precision).ToString("0.00") & " M/S"
+            result = Math.Round(dvalue / 1048576, precision).ToString("F" & precision) & " M/S"
         ElseIf (dvalue >= 1024 AndAlso dvalue < 1048576) Then
-            result = Math.Round(dvalue / 1024, precision).ToString("0.00") & " K/S"
+            result = Math.Round(dvalue / 1024, precision).ToString("F" & precision) & " K/S"
         ElseIf (dvalue >= 0 AndAlso dvalue < 1024) Then
-            result = Math.Round(dvalue, precision).ToString("0.00") & " B/S"
+            result = Math.Round(dvalue, precision).ToString("F" & precision) & " B/S"
         Else
             result = "?"
         End If

@@ -208,7 +208,7 @@ Public Class JpegCameraInfos : Implements ICameraInfos, ISerializable, IDisposab
     Protected Sub New(ByVal loadedjci As JpegCameraInfos)
         Dim Now As TimeSpan = System.DateTime.Now.TimeOfDay
         _CameraName = loadedjci.CameraName
-        _CameraId = Now.LocalCameraId()
+        _CameraId = Now.JpegCameraId()
         _CameraType = loadedjci.CameraType
         _DeviceName = loadedjci.DeviceName
         _DeviceId = loadedjci.DeviceId

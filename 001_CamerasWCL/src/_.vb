@@ -320,7 +320,7 @@ Imports AForge.Video
         ' The name is copied and the shared count is not incremented.
         _CameraName = loadedmci.CameraName
         ' The copy gets a new CameraId, unlike deserialization, which keeps the stored one.
-        _CameraId = LocalCameraId(currentnow)
+        _CameraId = MjpegCameraId(currentnow)
         _CameraType = loadedmci.CameraType
         _DeviceName = loadedmci.DeviceName
         _DeviceId = loadedmci.DeviceId
