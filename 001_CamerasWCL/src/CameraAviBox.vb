@@ -18,8 +18,8 @@ Public Class CameraAviBox
 
     Private Sub CameraAviBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
-        ' The player is first shown by NewFrame, on the AVI source's thread; its window is made
-        ' here on the UI thread, or it would belong to that thread and never be painted.
+        ' The player's repaints are posted from the AVI source's thread, which needs its window: it
+        ' is made here on the UI thread, or it would belong to that thread and never be painted.
         Dim h As IntPtr = VSP.Handle
     End Sub
 
@@ -113,12 +113,22 @@ Public Class CameraAviBox
 #End Region
 
     Private Sub VSP_NewFrame(sender As Object, ByRef image As System.Drawing.Bitmap) Handles VSP.NewFrame
+        ' Raised on the AVI source's thread: the controls are changed on the UI thread, posted
+        ' without waiting, since the UI thread may be waiting for the source in WaitForStop.
+        If InvokeRequired Then
+            BeginInvoke(New VideoSourcePlayer.NewFrameHandler(AddressOf VSP_NewFrame), sender, Nothing)
+            Return
+        End If
         ' The thumbnail stays visible until the first frame arrives, then the player takes over.
         PB.Visible = False
         VSP.Visible = True
     End Sub
 
     Private Sub VSP_PlayingFinished(sender As Object, reason As ReasonToFinishPlaying) Handles VSP.PlayingFinished
+        If InvokeRequired Then
+            BeginInvoke(New PlayingFinishedEventHandler(AddressOf VSP_PlayingFinished), sender, reason)
+            Return
+        End If
         VSP.Visible = False
         PB.Visible = True
         _IsRunning = False

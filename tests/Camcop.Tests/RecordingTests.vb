@@ -237,10 +237,15 @@ Public Class RecordingAviBoxTests
                 Next
 
                 ' Frames come on the source's thread; the player must paint them on the window's thread.
-                Dim frames = 0, paints = 0
+                Dim frames = 0, paints = 0, ui = Thread.CurrentThread, others = 0
                 AddHandler vsp.NewFrame, Sub(s As Object, ByRef img As Bitmap) Interlocked.Increment(frames)
                 AddHandler vsp.Paint, Sub() paints += 1
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pb, {EventArgs.Empty})
+                ' The box shows and hides its parts on the window's thread only.
+                For Each c In {pb, vsp}
+                    AddHandler c.VisibleChanged, Sub() If Thread.CurrentThread IsNot ui Then Interlocked.Increment(others)
+                Next
+                Dim click = Sub(c As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+                click(pb)
                 Dim watch = Diagnostics.Stopwatch.StartNew(), sawPlayer = False
                 Do Until (sawPlayer AndAlso pb.Visible) OrElse watch.ElapsedMilliseconds > 5000
                     Application.DoEvents()
@@ -252,6 +257,14 @@ Public Class RecordingAviBoxTests
                 Assert.Equal(5, frames)
                 Assert.True(paints >= 3, "No frame was painted; paints: " & paints)
                 Assert.Equal(tip, tt.GetToolTip(pb))
+
+                ' A click on the playing video stops it and brings the thumbnail back.
+                click(pb)
+                Assert.True(Pump(Function() vsp.Visible, 3000), "the player was not shown again")
+                click(vsp)
+                Assert.True(Pump(Function() pb.Visible AndAlso Not vsp.Visible, 3000), "the thumbnail did not come back after the stop")
+                Assert.Equal(tip, tt.GetToolTip(pb))
+                Assert.Equal(0, others)
             End Using
         End Using
     End Sub
