@@ -32,6 +32,8 @@ Public Class CameraReportingPanelNotes
       Me.Enabled = True
       If Not _CurrentNotesList Is Nothing Then _CurrentNotesList.Clear()
       NotesList_KLB.Items.Clear()
+      ' No note is selected while the editors are cleared, so clearing them changes no note.
+      _SelectedNote = Nothing
       Note_KTB_Title.Clear()
       Note_KTB_Details.Clear()
       'Sorting notes list in a descending manner
@@ -130,14 +132,14 @@ Public Class CameraReportingPanelNotes
     End If
   End Sub
 
-  Private Sub Note_KTB_Title_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Note_KTB_Title.KeyUp
-    ' Each key release writes into the note in memory; nothing is stored until SaveNotes. The
-    ' editors are disabled when there are no notes, which keeps _SelectedNote set here.
-    _SelectedNote.Title = Note_KTB_Title.Text
+  Private Sub Note_KTB_Title_TextChanged(sender As System.Object, e As System.EventArgs) Handles Note_KTB_Title.TextChanged
+    ' Each change, typed or made through the box's menu, writes into the note in memory; nothing
+    ' is stored until SaveNotes. Loading a note into the editors writes back the same text.
+    If _SelectedNote IsNot Nothing Then _SelectedNote.Title = Note_KTB_Title.Text
   End Sub
 
-  Private Sub Note_KTB_Details_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Note_KTB_Details.KeyUp
-    _SelectedNote.Details = Note_KTB_Details.Text
+  Private Sub Note_KTB_Details_TextChanged(sender As System.Object, e As System.EventArgs) Handles Note_KTB_Details.TextChanged
+    If _SelectedNote IsNot Nothing Then _SelectedNote.Details = Note_KTB_Details.Text
   End Sub
 
 #End Region

@@ -429,6 +429,11 @@ Public Class FormsReportingTests
             Click(form, "MenuTSB_Save")
             Dim note = saved().Single()
             Assert.Equal({"Back door", "Left open at noon"}, {note.Title, note.Details})
+            ' Text cut through the box's own menu is kept as typed text is.
+            details.SelectAll()
+            Part(Of ContextMenu)(details, "menu").MenuItems.Cast(Of MenuItem)().First(Function(m) m.Text = "Cu&t").PerformClick()
+            Click(form, "MenuTSB_Save")
+            Assert.Equal("", saved().Single().Details)
 
             Click(page, "HeaderTSB_DeleteNote")
             Assert.Empty(list.Items)
