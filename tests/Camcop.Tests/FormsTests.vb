@@ -433,7 +433,7 @@ Public Class FormsReportingTests
             details.SelectAll()
             Part(Of ContextMenu)(details, "menu").MenuItems.Cast(Of MenuItem)().First(Function(m) m.Text = "Cu&t").PerformClick()
             Click(form, "MenuTSB_Save")
-            Assert.Equal("", saved().Single().Details)
+            Assert.Equal({"Back door", ""}, {title.Text, saved().Single().Details})
 
             Click(page, "HeaderTSB_DeleteNote")
             Assert.Empty(list.Items)
