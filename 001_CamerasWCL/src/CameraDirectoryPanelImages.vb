@@ -119,9 +119,14 @@ Public Class CameraDirectoryPanelImages
             If (res = DialogResult.OK) Then
                 HeaderTSB_ExportImage.Enabled = False
                 ' The copy keeps the original file name and runs on the UI thread, with the button
-                ' disabled until it returns.
-                My.Computer.FileSystem.CopyFile(_CurrentImagePath, Path.Combine(FBD.SelectedPath, Path.GetFileName(_CurrentImagePath)))
-                HeaderTSB_ExportImage.Enabled = True
+                ' disabled until it returns; a failure (a file of that name there, too) is shown.
+                Try
+                    My.Computer.FileSystem.CopyFile(_CurrentImagePath, Path.Combine(FBD.SelectedPath, Path.GetFileName(_CurrentImagePath)))
+                Catch ex As Exception
+                    KryptonMessageBox.Show(ex.Message, "Export Image", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Finally
+                    HeaderTSB_ExportImage.Enabled = True
+                End Try
             End If
         End If
 

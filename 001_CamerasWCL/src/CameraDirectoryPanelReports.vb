@@ -75,16 +75,21 @@ Public Class CameraDirectoryPanelReports
 	Private Sub ExportFile(ByVal file As String)
         Me.UseWaitCursor = True
 		Me.SuspendLayout()
-		Dim DRD As DialogResult = FBD.ShowDialog
-		If DRD = Windows.Forms.DialogResult.OK Then
-			HeaderTSB_ExportTo.Enabled = False
-			' The copy keeps the source file name and overwrites any file of that name already in
-			' the chosen folder.
-			My.Computer.FileSystem.CopyFile(file, IO.Path.Combine(FBD.SelectedPath, IO.Path.GetFileName(file)), True)
+		Try
+			Dim DRD As DialogResult = FBD.ShowDialog
+			If DRD = Windows.Forms.DialogResult.OK Then
+				HeaderTSB_ExportTo.Enabled = False
+				' The copy keeps the source file name and overwrites any file of that name already in
+				' the chosen folder. A failure (no such file yet, a locked target) is shown.
+				My.Computer.FileSystem.CopyFile(file, IO.Path.Combine(FBD.SelectedPath, IO.Path.GetFileName(file)), True)
+			End If
+		Catch ex As Exception
+			ComponentFactory.Krypton.Toolkit.KryptonMessageBox.Show(ex.Message, "Export File", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+		Finally
 			HeaderTSB_ExportTo.Enabled = True
-		End If
-		Me.ResumeLayout()
-        Me.UseWaitCursor = False
+			Me.ResumeLayout()
+			Me.UseWaitCursor = False
+		End Try
 	End Sub
 
 #End Region

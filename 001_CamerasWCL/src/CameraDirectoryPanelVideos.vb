@@ -119,9 +119,14 @@ Public Class CameraDirectoryPanelVideos
             If (res = DialogResult.OK) Then
                 HeaderTSB_ExportVideo.Enabled = False
                 ' The copy keeps the original file name and runs on the UI thread, with the button
-                ' disabled until it returns.
-                My.Computer.FileSystem.CopyFile(_CurrentVideoPath, Path.Combine(FBD.SelectedPath, Path.GetFileName(_CurrentVideoPath)))
-                HeaderTSB_ExportVideo.Enabled = True
+                ' disabled until it returns; a failure (a file of that name there, too) is shown.
+                Try
+                    My.Computer.FileSystem.CopyFile(_CurrentVideoPath, Path.Combine(FBD.SelectedPath, Path.GetFileName(_CurrentVideoPath)))
+                Catch ex As Exception
+                    KryptonMessageBox.Show(ex.Message, "Export Video", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Finally
+                    HeaderTSB_ExportVideo.Enabled = True
+                End Try
             End If
         End If
 

@@ -54,8 +54,8 @@ Friend Class FormsRig
         Assert.True(Part(Of ToolStripItem)(Tools, toolsButton).Enabled)
     End Sub
 
-    ''' <summary>The next modal dialog shown on this thread (within 5 s) is answered with its accept button.</summary>
-    Public Shared Sub AnswerNextDialog()
+    ''' <summary>The next count modal dialogs shown on this thread (each within 5 s) are answered with their accept buttons.</summary>
+    Public Shared Sub AnswerNextDialog(Optional count As Integer = 1)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         Dim clock = Stopwatch.StartNew()
         AddHandler t.Tick, Sub()
@@ -63,6 +63,7 @@ Friend Class FormsRig
                                If dialog Is Nothing AndAlso clock.ElapsedMilliseconds < 5000 Then Return
                                t.Dispose()
                                If dialog IsNot Nothing Then CType(dialog.AcceptButton, Button).PerformClick()
+                               If dialog IsNot Nothing AndAlso count > 1 Then AnswerNextDialog(count - 1)
                            End Sub
         t.Start()
     End Sub
@@ -273,6 +274,10 @@ Public Class FormsDirectoryTests
                 FormsRig.AnswerNextDialog()
                 Click(page, "HeaderTSB_ExportImage")
                 Assert.Equal({Path.GetFileName(user(1))}, Directory.GetFiles(target).Select(Function(p) Path.GetFileName(p)).ToArray())
+                ' A second export finds the file there: the failure is shown and the button comes back.
+                FormsRig.AnswerNextDialog(2)
+                Click(page, "HeaderTSB_ExportImage")
+                Assert.True(Part(Of ToolStripItem)(page, "HeaderTSB_ExportImage").Enabled)
             Finally
                 Directory.Delete(target, True)
             End Try
@@ -297,6 +302,18 @@ Public Class FormsDirectoryTests
             Assert.StartsWith("1 - ", Part(Of ToolStripItem)(videos, "HeaderTSL_VideosCount").Text)
             Assert.Equal(video, Part(Of CameraAviBox)(videos, "CAB").SelectedAviFile)
             FormsRig.Shot("directory-videos")
+            ' An export into a folder that holds a file of that name is shown as failed; the button comes back.
+            Dim target = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "camcop-export-" & Guid.NewGuid().ToString("N"))).FullName
+            Try
+                File.WriteAllText(Path.Combine(target, Path.GetFileName(video)), "kept")
+                Part(Of FolderBrowserDialog)(videos, "FBD").SelectedPath = target
+                FormsRig.AnswerNextDialog(2)
+                Click(videos, "HeaderTSB_ExportVideo")
+                Assert.True(Part(Of ToolStripItem)(videos, "HeaderTSB_ExportVideo").Enabled)
+                Assert.Equal("kept", File.ReadAllText(Path.Combine(target, Path.GetFileName(video))))
+            Finally
+                Directory.Delete(target, True)
+            End Try
 
             Click(form, "MenuTSB_Reports")
             Dim reports = Part(Of CameraDirectoryPanelReports)(form, "CDPR")
@@ -308,6 +325,12 @@ Public Class FormsDirectoryTests
             Assert.Equal(dir.ReportsFilePath.FileSize.SizeString(2), Part(Of Label)(reports, "KL_ReportsFileSize").Text)
             ' The reports page writes the reports collected so far (the device's and the recording's).
             Assert.Equal(rig.Cam.Reporting.ReportsList.Count, CType(PersistingUtilities.LoadData(dir.ReportsFilePath), List(Of CameraReport)).Count)
+            ' So is the export of a file that is gone; the button and the cursor come back.
+            File.Delete(dir.NotesFilePath)
+            Part(Of FolderBrowserDialog)(reports, "FBD").SelectedPath = Path.GetTempPath()
+            FormsRig.AnswerNextDialog(2)
+            Click(reports, "CMS_ENF")
+            Assert.True(Part(Of ToolStripItem)(reports, "HeaderTSB_ExportTo").Enabled AndAlso Not reports.UseWaitCursor)
             FormsRig.Shot("directory-reports")
             rig.CloseThrough(form, "MenuTSB_Close", "MenuTSB_Directory")
         End Using
