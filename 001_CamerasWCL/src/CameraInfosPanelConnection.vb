@@ -34,6 +34,7 @@ Public Class CameraInfosPanelConnection
                     SetKTB_PU(False)
                 End If
                 SetKTB_PC(infos.PreventCaching)
+                KTB_PC.Enabled = True
                 ' Still-image cameras have no user-agent setting, so that field is blanked and
                 ' locked.
                 KTB_HUA.Text = ""

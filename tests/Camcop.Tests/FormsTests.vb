@@ -377,6 +377,22 @@ Public Class FormsInfosTests
         End Using
     End Sub
 
+    <Fact> Public Sub TheCachingFieldCanBeChangedForAStillImageCameraAfterAMotionJpegOne()
+        Using rig As New FormsRig(start:=False)
+            Dim still As New Camera(New JpegCameraInfos(rig.Server.Url("still")))
+            Dim folder = still.Directory.CameraFolderPath
+            Try
+                Dim http = Part(Of CameraInfosPanelConnection)(rig.Open(Of CameraInfosForm)("MenuTSB_Infos"), "CIPC")
+                Assert.False(Part(Of TextBox)(http, "KTB_PC").Enabled)
+                http.SelectedCamera = still
+                Assert.True(Part(Of TextBox)(http, "KTB_PC").Enabled)
+            Finally
+                still.Dispose()
+                Directory.Delete(folder, True)
+            End Try
+        End Using
+    End Sub
+
     <Fact> Public Sub ALoginWithoutPasswordIsSavedEmptyWithBasicAuthentication()
         Using rig As New FormsRig()
             Dim infos = CType(rig.Cam.Infos, MjpegCameraInfos)
