@@ -44,6 +44,7 @@ Public Class CameraAviBox
 #Region "Load Info"
 
     Private Sub LoadAviInfos()
+        Dim OldImage As Image = PB.Image
         SuspendLayout()
         Try
             If String.IsNullOrEmpty(_SelectedAviFile) Then
@@ -57,6 +58,7 @@ Public Class CameraAviBox
 
             PB.SizeMode = PictureBoxSizeMode.StretchImage
             PB.Image = _AviFileInfos.StartUpFrame.Thumbnail(PB.Width, PB.Height)
+            _AviFileInfos.StartUpFrame.Dispose()
 
             Dim TipContent As New System.Text.StringBuilder
             TipContent.AppendLine(Path.GetFileName(_AviFileInfos.VideoFilePath))
@@ -83,6 +85,7 @@ Public Class CameraAviBox
         Finally
             PB.Visible = True
             VSP.Visible = False
+            If OldImage IsNot Nothing Then OldImage.Dispose()
         End Try
         ResumeLayout()
     End Sub

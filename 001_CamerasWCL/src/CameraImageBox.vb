@@ -16,7 +16,9 @@ Public Class CameraImageBox
 
     Private _SelectedImagePath As String
     Public Sub LoadImage()
+        Dim OldImage As Image = Me.PB.Image
         If (Me.PB.Image IsNot Nothing) Then Me.PB.Image = Nothing
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         If String.IsNullOrWhiteSpace(_SelectedImagePath) Then
             Me.PB.Image = My.Resources.Img_Image

@@ -30,6 +30,7 @@ Public Class CameraInfosPanelLogin
                 KTB_UserName.Text = JpegInfos.Login
                 KTB_Password.Text = JpegInfos.Password
                 ShowPassword(False)
+                KCB_ShowPassword.Checked = False
                 KCB_ForceBasicAuthentication.Checked = JpegInfos.ForceBasicAuthentication
 
             ElseIf _SelectedCamera.Infos.CameraType = CameraType.MjpegCamera Then
@@ -40,6 +41,7 @@ Public Class CameraInfosPanelLogin
                 KTB_UserName.Text = MjpegInfos.Login
                 KTB_Password.Text = MjpegInfos.Password
                 ShowPassword(False)
+                KCB_ShowPassword.Checked = False
                 KCB_ForceBasicAuthentication.Checked = MjpegInfos.ForceBasicAuthentication
 
             Else

@@ -50,6 +50,7 @@ Public Class CameraPanel
             Else
 
                 'Update Display
+                Me.HeaderBar.Values.Image = My.Resources.Img_Webcam
                 Me.HeaderBar.Values.Heading = "Camera Name"
                 Me.HeaderBar.Values.Description = "(Camera Id)"
 

@@ -69,6 +69,7 @@ Public Class CameraViewPanel
                     VSP.BringToFront()
                 End If
             Else
+                VSP.VideoSource = Nothing
                 SetBack("Initial")
             End If
             ResumeLayout()

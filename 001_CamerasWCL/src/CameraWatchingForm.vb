@@ -137,7 +137,6 @@ Public Class CameraWatchingForm
         ElseIf KCB_Scene.SelectedIndex = 1 Then
             KRB_FramesUpdates.Enabled = True
             KRB_TimeUpdate.Enabled = True
-            KNUD_FramesUpdates.Enabled = True
             ' A stored time of 0 means frame-based updating, the same value GetParameters writes
             ' for the frames choice.
             If KNUD_TimeUpdate.Value = 0 Then
@@ -145,6 +144,9 @@ Public Class CameraWatchingForm
             Else
                 KRB_TimeUpdate.Checked = True
             End If
+            ' A radio already checked raises no CheckedChanged, so its field is enabled here.
+            KNUD_FramesUpdates.Enabled = KRB_FramesUpdates.Checked
+            KNUD_TimeUpdate.Enabled = KRB_TimeUpdate.Checked
         End If
     End Sub
 
