@@ -253,7 +253,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
         End Select
     End Sub
     ''' <summary>
-    ''' Attached permanently through Handles, so any stream error ends the running state,
+    ''' Attached through Handles until Dispose, so any stream error ends the running state,
     ''' whatever call is in progress.
     ''' </summary>
     Private Sub CatchError(ByVal sender As Object, ByVal e As VideoSourceErrorEventArgs) Handles _VideoSource.VideoSourceError
@@ -312,11 +312,16 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Protected Overridable Sub Dispose(ByVal disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
-                ' Only the timer is released here. The stream belongs to the JpegCameraInfos
-                ' and is stopped by its Dispose.
+                ' Only the timer is released here, and this device's handlers are detached from
+                ' the stream. The stream belongs to the JpegCameraInfos and is stopped by its Dispose.
                 StopTimer()
                 _Timer.Dispose()
                 _Timer = Nothing
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
+                RemoveHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchEachFrame
+                RemoveHandler _VideoSource.VideoSourceError, AddressOf CatchError
             End If
         End If
         Me.disposedValue = True

@@ -289,6 +289,11 @@ Public Class LocalCameraDevice
                 StopTimer()
                 _Timer.Dispose()
                 _Timer = Nothing
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
+                RemoveHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchEachFrame
+                RemoveHandler _VideoSource.VideoSourceError, AddressOf CatchError
             End If
         End If
         Me.disposedValue = True

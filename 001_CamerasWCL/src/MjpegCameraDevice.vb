@@ -17,7 +17,7 @@ Public Class MjpegCameraDevice
 
     ''' <summary>
     ''' WithEvents lets the Handles clauses on CatchEachFrame and CatchError attach to the
-    ''' stream assigned here. They stay attached for the object's life, while the first-frame
+    ''' stream assigned here. They stay attached until Dispose, while the first-frame
     ''' and last-frame handlers are added and removed per call.
     ''' </summary>
     Private WithEvents _VideoSource As MJPEGStream
@@ -402,7 +402,7 @@ Public Class MjpegCameraDevice
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub CatchError(ByVal sender As Object, ByVal e As VideoSourceErrorEventArgs) Handles _VideoSource.VideoSourceError
-        ' Always attached through Handles, so an error in any phase ends the run and raises
+        ' Attached through Handles until Dispose, so an error in any phase ends the run and raises
         ' CameraAborted with the source's description.
         _IsRunning = False
         StopTimer()
@@ -539,10 +539,15 @@ Public Class MjpegCameraDevice
         If Not Me.disposedValue Then
             If disposing Then
                 ' The stream belongs to the infos object and is neither stopped nor released
-                ' here; only the timer is.
+                ' here; only the timer is, and this device's handlers are detached from it.
                 StopTimer()
                 _Timer.Dispose()
                 _Timer = Nothing
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
+                RemoveHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
+                RemoveHandler _VideoSource.NewFrame, AddressOf CatchEachFrame
+                RemoveHandler _VideoSource.VideoSourceError, AddressOf CatchError
             End If
         End If
         ' Set even when disposing is False, so any later call does nothing.

@@ -182,6 +182,24 @@ Public Class DeviceErrorTests
     End Sub
 End Class
 
+Public Class DeviceDisposeTests
+    <Theory, InlineData(CameraType.MjpegCamera), InlineData(CameraType.JpegCamera)>
+    Public Sub DisposedDeviceTakesNoMoreFramesFromTheStreamItShares(type As CameraType)
+        Using srv As TestCameraServer = If(type = CameraType.MjpegCamera, New TestMjpegServer(), DirectCast(New TestJpegServer(), TestCameraServer))
+            WithCamera(type, srv.Url("cam"),
+                       Sub(cam, log)
+                           cam.Device.Start()
+                           log.WaitFor("Started")
+                           DirectCast(cam.Device, IDisposable).Dispose()
+                           srv.Frame = TestCameraServer.MakeFrame(320, 240, Color.Red)
+                           Thread.Sleep(500)
+                           ' Still the blue frame taken before Dispose.
+                           Assert.True(cam.Device.CurrentFrame.GetPixel(10, 10).B > 100)
+                       End Sub)
+        End Using
+    End Sub
+End Class
+
 Public Class DeviceThreadTests
     <Fact> Public Sub EventsAreHandledOnTheThreadThatMadeTheCamera()
         Using srv As New TestMjpegServer()
