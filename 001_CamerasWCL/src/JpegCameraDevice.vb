@@ -203,7 +203,8 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
 
 #Region "Instance Methods: Stop"
     Public Sub [Stop]() Implements ICameraDevice.Stop
-        If IsRunning Then
+        ' A stream still waiting for its first frame is stopped too.
+        If IsRunning OrElse _VideoSource.IsRunning Then
             RaiseEvent CameraStopping(Me, New CameraStoppingReport)
             ' Attached only here, so CameraStopped follows Stop and never Restart.
             AddHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
@@ -243,6 +244,9 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Private Sub CatchLastFrame(ByVal sender As Object, ByVal e As ReasonToFinishPlaying)
         _IsRunning = False
         StopTimer()
+        ' A run that ends before its first frame leaves no one-shot handler behind.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         ' DeviceLost is reported as CameraAborted. Any other reason raises nothing.
         Select Case e
             Case ReasonToFinishPlaying.StoppedByUser

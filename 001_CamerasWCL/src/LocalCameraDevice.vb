@@ -168,7 +168,8 @@ Public Class LocalCameraDevice
     ''' CameraStopped is raised from PlayingFinished by CatchLastFrame, not by this method.
     ''' </summary>
     Public Sub [Stop]() Implements ICameraDevice.Stop
-        If IsRunning Then
+        ' A device still waiting for its first frame is stopped too.
+        If IsRunning OrElse _VideoSource.IsRunning Then
             RaiseEvent CameraStopping(Me, New CameraStoppingReport)
             AddHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
             Try
@@ -211,6 +212,9 @@ Public Class LocalCameraDevice
     Private Sub CatchLastFrame(sender As Object, e As ReasonToFinishPlaying)
         _IsRunning = False
         StopTimer()
+        ' A run that ends before its first frame leaves no one-shot handler behind.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         If e = ReasonToFinishPlaying.StoppedByUser Then
             RemoveHandler _VideoSource.PlayingFinished, AddressOf CatchLastFrame
             RaiseEvent CameraStopped(Me, New CameraStoppedReport)

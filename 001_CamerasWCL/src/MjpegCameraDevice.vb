@@ -313,7 +313,8 @@ Public Class MjpegCameraDevice
     ''' <remarks></remarks>
     Public Sub [Stop]() _
         Implements ICameraDevice.Stop
-        If IsRunning Then
+        ' A stream still waiting for its first frame is stopped too.
+        If IsRunning OrElse _VideoSource.IsRunning Then
             RaiseEvent CameraStopping(Me, New CameraStoppingReport)
             ' Attached before the stop is signalled so the PlayingFinished raised by this stop
             ' reaches it. CatchLastFrame then clears IsRunning and raises CameraStopped.
@@ -384,6 +385,9 @@ Public Class MjpegCameraDevice
     Private Sub CatchLastFrame(ByVal sender As Object, ByVal e As ReasonToFinishPlaying)
         _IsRunning = False
         StopTimer()
+        ' A run that ends before its first frame leaves no one-shot handler behind.
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
+        RemoveHandler _VideoSource.NewFrame, AddressOf CatchRestartFirstFrame
         ' Only a stop by the user detaches this handler and raises CameraStopped. A lost
         ' device raises CameraAborted. Any other reason only clears the flag and stops the
         ' timer.

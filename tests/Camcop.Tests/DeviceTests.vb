@@ -180,6 +180,24 @@ Public Class DeviceErrorTests
                        End Sub)
         End Using
     End Sub
+
+    <Theory, InlineData(CameraType.MjpegCamera), InlineData(CameraType.JpegCamera)>
+    Public Sub StopBeforeTheFirstFrameEndsTheStreamInStopped(type As CameraType)
+        Dim silent As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0) ' connects, never answers
+        silent.Start()
+        Try
+            WithCamera(type, String.Format("http://127.0.0.1:{0}/cam/video.cgi", CType(silent.LocalEndpoint, Net.IPEndPoint).Port),
+                       Sub(cam, log)
+                           cam.Device.Start()
+                           Thread.Sleep(200)
+                           cam.Device.Stop()
+                           log.WaitFor("Stopped", 3000)
+                           Assert.False(cam.Device.VideoSource.IsRunning)
+                       End Sub)
+        Finally
+            silent.Stop()
+        End Try
+    End Sub
 End Class
 
 Public Class DeviceDisposeTests
