@@ -19,6 +19,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
 
     Private _CurrentFrameSize As Size
     Private _CurrentFrame As Bitmap
+    Private ReadOnly _FrameLock As New Object
 
     Private _IsRunning As Boolean
     Private _FPS As Double
@@ -64,7 +65,10 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
 
     Public ReadOnly Property CurrentFrame As Bitmap Implements ICameraDevice.CurrentFrame
         Get
-            Return _CurrentFrame
+            ' A copy, as the device disposes its own frame when the next one comes.
+            SyncLock _FrameLock
+                Return If(_CurrentFrame Is Nothing, Nothing, AForge.Imaging.Image.Clone(_CurrentFrame))
+            End SyncLock
         End Get
     End Property
 
@@ -232,7 +236,11 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Private Sub CatchEachFrame(ByVal sender As Object, ByVal e As NewFrameEventArgs) Handles _VideoSource.NewFrame
         ' The stream disposes the bitmap it passes in after the handlers return, so only a
         ' copy can be kept. This handler is attached through Handles and runs for every frame.
-        _CurrentFrame = AForge.Imaging.Image.Clone(e.Frame)
+        ' The copy it replaces is disposed.
+        SyncLock _FrameLock
+            If _CurrentFrame IsNot Nothing Then _CurrentFrame.Dispose()
+            _CurrentFrame = AForge.Imaging.Image.Clone(e.Frame)
+        End SyncLock
     End Sub
     Private Sub CatchRestartFirstFrame(ByVal sender As Object, ByVal e As NewFrameEventArgs)
         _IsRunning = True

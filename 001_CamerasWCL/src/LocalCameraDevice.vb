@@ -20,6 +20,7 @@ Public Class LocalCameraDevice
     Private _AllowedFramesSizes As List(Of Size)
     Private _CurrentFrameSize As Size
     Private _CurrentFrame As Bitmap
+    Private ReadOnly _FrameLock As New Object
 
     Private _IsRunning As Boolean
     Private _FPS As Double, _BPS As Double
@@ -63,7 +64,10 @@ Public Class LocalCameraDevice
     End Property
     Public ReadOnly Property CurrentFrame As System.Drawing.Bitmap Implements ICameraDevice.CurrentFrame
         Get
-            Return _CurrentFrame
+            ' A copy, as the device disposes its own frame when the next one comes.
+            SyncLock _FrameLock
+                Return If(_CurrentFrame Is Nothing, Nothing, Image.Clone(_CurrentFrame))
+            End SyncLock
         End Get
     End Property
 
@@ -191,9 +195,13 @@ Public Class LocalCameraDevice
     End Sub
     ''' <summary>
     ''' AForge disposes the frame after its handlers return, so it must be cloned to stay usable.
+    ''' The clone it replaces is disposed.
     ''' </summary>
     Private Sub CatchEachFrame(sender As Object, e As NewFrameEventArgs) Handles _VideoSource.NewFrame
-        _CurrentFrame = Image.Clone(e.Frame)
+        SyncLock _FrameLock
+            If _CurrentFrame IsNot Nothing Then _CurrentFrame.Dispose()
+            _CurrentFrame = Image.Clone(e.Frame)
+        End SyncLock
     End Sub
     ''' <summary>
     ''' Runs on the capture thread and detaches itself, so CameraRestarted fires once per Restart.

@@ -24,6 +24,7 @@ Public Class MjpegCameraDevice
 
     Private _CurrentFrameSize As Size
     Private _CurrentFrame As Bitmap
+    Private ReadOnly _FrameLock As New Object
 
     ''' <summary>
     ''' Becomes True only when the first frame after a start or restart arrives, not when Start
@@ -95,7 +96,10 @@ Public Class MjpegCameraDevice
     Public ReadOnly Property CurrentFrame As Bitmap _
         Implements ICameraDevice.CurrentFrame
         Get
-            Return _CurrentFrame
+            ' A copy, as the device disposes its own frame when the next one comes.
+            SyncLock _FrameLock
+                Return If(_CurrentFrame Is Nothing, Nothing, AForge.Imaging.Image.Clone(_CurrentFrame))
+            End SyncLock
         End Get
     End Property
 
@@ -358,8 +362,11 @@ Public Class MjpegCameraDevice
     ''' <remarks></remarks>
     Private Sub CatchEachFrame(ByVal sender As Object, ByVal e As NewFrameEventArgs) Handles _VideoSource.NewFrame
         ' The frame passed with NewFrame is only valid during the handler, so a copy is kept
-        ' for CurrentFrame.
-        _CurrentFrame = AForge.Imaging.Image.Clone(e.Frame)
+        ' for CurrentFrame. The copy it replaces is disposed.
+        SyncLock _FrameLock
+            If _CurrentFrame IsNot Nothing Then _CurrentFrame.Dispose()
+            _CurrentFrame = AForge.Imaging.Image.Clone(e.Frame)
+        End SyncLock
     End Sub
 
     ''' <summary>
