@@ -24,7 +24,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Private _IsRunning As Boolean
     Private _FPS As Double
     Private _BPS As Double
-    Private _Lastbps As TimeSpan
+    Private _Lastbps As Date
 
     ''' <summary>
     ''' System.Timers.Timer raises Elapsed on a thread-pool thread, so Windows Forms handlers of
@@ -95,7 +95,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
 #Region "Instance Methods: Main"
 
     Private Sub _Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Elapsed
-        Dim Now As TimeSpan = System.DateTime.Now.TimeOfDay
+        Dim Now As Date = System.DateTime.UtcNow
         ' AForge's BytesReceived counts the bytes since the property was last read, so
         ' dividing by the seconds since the previous tick gives bytes per second.
         _BPS = _VideoSource.BytesReceived / (Now - _Lastbps).TotalSeconds
@@ -285,7 +285,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
             _FPS = 0
             _BPS = 0
             ' The rates restart from zero, and the first interval is measured from here.
-            _Lastbps = System.DateTime.Now.TimeOfDay
+            _Lastbps = System.DateTime.UtcNow
             _Timer.Start()
             ' Reading BytesReceived clears its count, so the first tick leaves out bytes
             ' received before the timer started.

@@ -24,7 +24,7 @@ Public Class LocalCameraDevice
 
     Private _IsRunning As Boolean
     Private _FPS As Double, _BPS As Double
-    Private _Lastbps As TimeSpan
+    Private _Lastbps As Date
 
     Private WithEvents _Timer As New System.Timers.Timer With {.Interval = 1000, .AutoReset = True}
 
@@ -92,8 +92,8 @@ Public Class LocalCameraDevice
     ''' to the UI thread themselves.
     ''' </summary>
     Private Sub _Timer_Tick(sender As Object, e As System.EventArgs) Handles _Timer.Elapsed
-        Dim curtime As TimeSpan
-        curtime = Now.TimeOfDay
+        Dim curtime As Date
+        curtime = Date.UtcNow
 
         ' In AForge, reading BytesReceived returns the bytes counted since the last read and
         ' resets the counter, so each tick measures only the last interval.
@@ -260,7 +260,7 @@ Public Class LocalCameraDevice
         If Not _Timer.Enabled Then
             _FPS = 0
             _BPS = 0
-            _Lastbps = Now.TimeOfDay
+            _Lastbps = Date.UtcNow
             _Timer.Start()
             Dim r = _VideoSource.BytesReceived
         End If

@@ -35,10 +35,10 @@ Public Class MjpegCameraDevice
     Private _FPS As Double
     Private _BPS As Double
     ''' <summary>
-    ''' Time of day at the previous tick. The span since it is the interval that the bytes
-    ''' counted on the next tick are divided by.
+    ''' Time at the previous tick, in UTC so that midnight does not turn it back. The span since
+    ''' it is the interval that the bytes counted on the next tick are divided by.
     ''' </summary>
-    Private _Lastbps As TimeSpan
+    Private _Lastbps As Date
 
     ''' <summary>
     ''' Fires every 1000 ms until stopped. System.Timers.Timer raises Elapsed on a thread pool
@@ -163,7 +163,7 @@ Public Class MjpegCameraDevice
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub _Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Timer.Elapsed
-        Dim newtime As TimeSpan = Now.TimeOfDay
+        Dim newtime As Date = Date.UtcNow
         ' BytesReceived on an AForge stream counts bytes since the property was last read, so
         ' each tick gets only this interval's bytes. Example: 460,800 bytes over 0.5 s gives
         ' 921,600 per second.
@@ -436,7 +436,7 @@ Public Class MjpegCameraDevice
             _FPS = 0
             _BPS = 0
             ' Baseline for the first tick's interval.
-            _Lastbps = Now.TimeOfDay
+            _Lastbps = Date.UtcNow
             _Timer.Start()
             ' Reading BytesReceived resets its count, so the first tick measures only bytes
             ' received after the timer started.
