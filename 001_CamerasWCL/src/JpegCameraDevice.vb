@@ -118,7 +118,9 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
         If Not IsRunning Then
             RaiseEvent CameraStarting(Me, New CameraStartingReport)
             ' Attached before Start so the first frame cannot arrive unobserved. It removes
-            ' itself after raising CameraStarted.
+            ' itself after raising CameraStarted; it is removed first so a second Start before
+            ' that frame does not attach it twice.
+            RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             AddHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             Try
                 _VideoSource.Start()
@@ -132,6 +134,7 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
     Public Sub Start(ByVal framesize As Size) Implements ICameraDevice.Start
         If Not IsRunning Then
             RaiseEvent CameraStarting(Me, New CameraStartingReport)
+            RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             AddHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             Dim currenturl As String = _VideoSource.Source
             Try

@@ -112,6 +112,7 @@ Public Class LocalCameraDevice
     Public Sub Start() Implements ICameraDevice.Start
         If IsRunning = False Then
             RaiseEvent CameraStarting(Me, New CameraStartingReport)
+            RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             AddHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             Try
                 _VideoSource.Start()

@@ -190,7 +190,9 @@ Public Class MjpegCameraDevice
         If Not IsRunning Then
             RaiseEvent CameraStarting(Me, New CameraStartingReport)
             ' Attached before Start so the first frame cannot arrive before the handler
-            ' exists. The handler removes itself once it has run.
+            ' exists. The handler removes itself once it has run; it is removed first so a
+            ' second Start before that frame does not attach it twice.
+            RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             AddHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             Try
                 _VideoSource.Start()
@@ -211,6 +213,7 @@ Public Class MjpegCameraDevice
         Implements ICameraDevice.Start
         If Not IsRunning Then
             RaiseEvent CameraStarting(Me, New CameraStartingReport)
+            RemoveHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             AddHandler _VideoSource.NewFrame, AddressOf CatchFirstFrame
             ' Kept so the previous URL can be put back if building the new one or starting
             ' fails.
