@@ -69,7 +69,10 @@ Public Class CameraImaging
                 ' The path is built inside the Try, so failures in folder creation or naming are
                 ' reported through the not-saved event instead of thrown.
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.User))
-                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                ' The device hands out a copy of its frame, released once saved.
+                Using frame As Bitmap = _CamDevice.CurrentFrame
+                    frame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
                 RaiseEvent CameraUserImageSaved(Me, New CameraUserImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -88,7 +91,10 @@ Public Class CameraImaging
             Try
 
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.Scheduler))
-                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                ' The device hands out a copy of its frame, released once saved.
+                Using frame As Bitmap = _CamDevice.CurrentFrame
+                    frame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
                 RaiseEvent CameraSchedulerImageSaved(Me, New CameraSchedulerImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -107,7 +113,10 @@ Public Class CameraImaging
             Try
 
                 Dim fullpath As String = IO.Path.Combine(_CamDirectory.ImagesFolderPath, ImageFileId(CameraActorType.Detector))
-                _CamDevice.CurrentFrame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                ' The device hands out a copy of its frame, released once saved.
+                Using frame As Bitmap = _CamDevice.CurrentFrame
+                    frame.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
                 RaiseEvent CameraDetectorImageSaved(Me, New CameraDetectorImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -137,6 +146,7 @@ Public Class CameraImaging
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 imgcrop.Dispose()
+                frame.Dispose()
                 RaiseEvent CameraUserImageSaved(Me, New CameraUserImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -159,6 +169,7 @@ Public Class CameraImaging
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 imgcrop.Dispose()
+                frame.Dispose()
                 RaiseEvent CameraSchedulerImageSaved(Me, New CameraSchedulerImageSavedReport(fullpath))
 
             Catch ex As Exception
@@ -181,6 +192,7 @@ Public Class CameraImaging
                 Dim imgcrop As Bitmap = frame.Clone(area, frame.PixelFormat)
                 imgcrop.Save(fullpath, Drawing.Imaging.ImageFormat.Jpeg)
                 imgcrop.Dispose()
+                frame.Dispose()
                 RaiseEvent CameraDetectorImageSaved(Me, New CameraDetectorImageSavedReport(fullpath))
 
             Catch ex As Exception
