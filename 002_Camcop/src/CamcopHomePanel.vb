@@ -9,9 +9,9 @@ Public Class CamcopHomePanel
     Public Event CameraLoadRequested As EventHandler(Of CameraLoadRequestedEventArgs)
 
     Private Sub CSP_CameraLoadRequested(sender As Object, e As CameraLoadRequestedEventArgs) Handles CSP.CameraLoadRequested
-        ' CameraSelectPanel asks with Nothing when no camera was ever selected, and with the last
-        ' selection after the list emptied, which the list has disposed (VideoSource is then
-        ' Nothing). Neither can make a Camera, so Load on an empty list does nothing.
+        ' CameraSelectPanel asks with Nothing when no camera is selected, as after the list
+        ' emptied; a disposed infos has no VideoSource. Neither can make a Camera, so Load on an
+        ' empty list does nothing.
         If e.CameraInfos Is Nothing OrElse e.CameraInfos.VideoSource Is Nothing Then Return
         RaiseEvent CameraLoadRequested(Me, e)
     End Sub

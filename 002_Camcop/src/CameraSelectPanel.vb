@@ -39,13 +39,14 @@ Public Class CameraSelectPanel
     Public Event CameraLoadRequested As EventHandler(Of CameraLoadRequestedEventArgs)
 
     Private Sub KB_LoadCamera_Click(sender As System.Object, e As System.EventArgs) Handles KB_LoadCamera.Click
-        ' Handlers get Nothing if no camera was ever selected, and the last selection is kept
-        ' after the list empties.
+        ' Handlers get Nothing if no camera is selected, as after the list empties.
         RaiseEvent CameraLoadRequested(Me, New CameraLoadRequestedEventArgs(_CurrentCI))
     End Sub
 
     Private Sub CLP_CameraListEmpty(sender As Object, e As EventArgs) Handles CLP.CameraListEmpty
-        ' Visibility is left unchanged; clearing Infos blanks the fields.
+        ' Visibility is left unchanged; clearing Infos blanks the fields, and the gone camera is
+        ' no longer the one to load.
+        _CurrentCI = Nothing
         LCIP.Infos = Nothing
         LCIP.Enabled = False
         WCIP.Infos = Nothing
