@@ -154,7 +154,9 @@ Public Class VideoRecorder
                     AddHandler _VideoSource.NewFrame, AddressOf _VideoSource_NewFrameTimed
                 End If
 
-                _StartTime = Today + Now.TimeOfDay.Exact
+                ' Read once, so the date and the time of day can't fall either side of midnight.
+                Dim vNow As Date = Now
+                _StartTime = vNow.Date + vNow.TimeOfDay.Exact
                 _VideoTime = videotime
 
                 _BackWorker.RunWorkerAsync()
