@@ -6,8 +6,7 @@ Imports AForge.Video
 ''' MJPEG Web Camera Infos class
 ''' </summary>
 ''' <remarks></remarks>
-<Serializable()> Public Class _
-                    MjpegCameraInfos
+<Serializable()> Public Class MjpegCameraInfos
     Implements ICameraInfos, ISerializable, IDisposable
 
 #Region "Private Fields"
