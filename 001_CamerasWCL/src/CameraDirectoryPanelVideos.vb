@@ -132,25 +132,25 @@ Public Class CameraDirectoryPanelVideos
 
     End Sub
 
-    Private Sub CMS_FAI_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FAV.Click
+    Private Sub CMS_FAV_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FAV.Click
         HeaderTSB_FilterVideos.Text = "All Videos"
         UpdateFilterVideosList(CameraActorType.All)
 
     End Sub
 
-    Private Sub CMS_FUI_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FUV.Click
+    Private Sub CMS_FUV_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FUV.Click
         HeaderTSB_FilterVideos.Text = "User Videos"
         UpdateFilterVideosList(CameraActorType.User)
 
     End Sub
 
-    Private Sub CMS_FSI_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FSV.Click
+    Private Sub CMS_FSV_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FSV.Click
         HeaderTSB_FilterVideos.Text = "Scheduler Videos"
         UpdateFilterVideosList(CameraActorType.Scheduler)
 
     End Sub
 
-    Private Sub CMS_FDI_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FDV.Click
+    Private Sub CMS_FDV_Click(sender As System.Object, e As System.EventArgs) Handles CMS_FDV.Click
         HeaderTSB_FilterVideos.Text = "Detector Videos"
         UpdateFilterVideosList(CameraActorType.Detector)
 

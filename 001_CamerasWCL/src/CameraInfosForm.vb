@@ -102,7 +102,7 @@ Public Class CameraInfosForm
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuTSB_Cancel.Click
+    Private Sub MenuTSB_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuTSB_Cancel.Click
 
         DialogResult = Windows.Forms.DialogResult.Cancel
         Close()

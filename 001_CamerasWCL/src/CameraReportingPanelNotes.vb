@@ -117,7 +117,7 @@ Public Class CameraReportingPanelNotes
     NotesList_KLB.SelectedItem = NotesList_KLB.Items(0)
   End Sub
 
-  Private Sub NotesList_LB_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles NotesList_KLB.SelectedValueChanged
+  Private Sub NotesList_KLB_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles NotesList_KLB.SelectedValueChanged
     Dim SelectedIndex As Integer = NotesList_KLB.SelectedIndex
     If SelectedIndex >= 0 Then
       ' The list box items were added in _CurrentNotesList order, so the same index picks the

@@ -440,7 +440,7 @@ Public Class CameraWatching : Implements IDisposable
     ''' Handles this class's own event: starts the looping alarm, then starts detector recording
     ''' for video reactions.
     ''' </summary>
-    Private Sub CameraWatching_CameraMotionDetectorMotionAppeared(sender As Object, e As EventArgs) Handles Me.CameraWatchingMotionAppeared
+    Private Sub CameraWatching_CameraWatchingMotionAppeared(sender As Object, e As EventArgs) Handles Me.CameraWatchingMotionAppeared
         Me.PlayAlarm()
 
         If (Me._MotionReaction = CameraMotionReactionType.ImagesAnsVideos OrElse Me._MotionReaction = CameraMotionReactionType.VideosRecords) Then
@@ -451,7 +451,7 @@ Public Class CameraWatching : Implements IDisposable
     ''' <summary>
     ''' Recording is stopped before the alarm is silenced.
     ''' </summary>
-    Private Sub CameraWatching_CameraMotionDetectorMotionDisappeared(sender As Object, e As EventArgs) Handles Me.CameraWatchingMotionDisappeared
+    Private Sub CameraWatching_CameraWatchingMotionDisappeared(sender As Object, e As EventArgs) Handles Me.CameraWatchingMotionDisappeared
 
         If (Me._MotionReaction = CameraMotionReactionType.ImagesAnsVideos OrElse Me._MotionReaction = CameraMotionReactionType.VideosRecords) Then
             Me._CamRecording.StopRecord(CameraActorType.Detector)

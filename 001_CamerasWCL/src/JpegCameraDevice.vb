@@ -95,15 +95,15 @@ Public Class JpegCameraDevice : Implements ICameraDevice, IDisposable
 #Region "Instance Methods: Main"
 
     Private Sub _Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Elapsed
-        Dim Now As Date = System.DateTime.UtcNow
+        Dim newtime As Date = System.DateTime.UtcNow
         ' AForge's BytesReceived counts the bytes since the property was last read, so
         ' dividing by the seconds since the previous tick gives bytes per second.
-        _BPS = _VideoSource.BytesReceived / (Now - _Lastbps).TotalSeconds
+        _BPS = _VideoSource.BytesReceived / (newtime - _Lastbps).TotalSeconds
         ' Each frame is taken as three bytes per unit of ToSurface. If ToSurface gives 307200,
         ' then 1843200 bytes per second reads as 2 fps. The first tick comes a second after
         ' the first frame, by which time the size is set.
         _FPS = _BPS / (_CurrentFrameSize.ToSurface * 3)
-        _Lastbps = Now
+        _Lastbps = newtime
 
         RaiseEvent CameraSecondWorkingEllapsed(Me, e)
     End Sub

@@ -36,9 +36,9 @@ Public Class JpegCameraInfos : Implements ICameraInfos, ISerializable, IDisposab
 
 #Region "Constructor"
     Public Sub New(ByVal url As String)
-        Dim Now As TimeSpan = System.DateTime.Now.TimeOfDay
+        Dim currentnow As TimeSpan = System.DateTime.Now.TimeOfDay
         _VideoSource = New JPEGStream(url)
-        _CameraId = Now.JpegCameraId()
+        _CameraId = currentnow.JpegCameraId()
         _CameraName = String.Format("Jpeg Web Camera {0}", _Count)
         _CameraType = CameraType.JpegCamera
         _DeviceName = WebCamerasUtilities.WebCamDeviceName(url)
@@ -206,9 +206,9 @@ Public Class JpegCameraInfos : Implements ICameraInfos, ISerializable, IDisposab
     ''' The copy gets its own stream and a new CameraId instead of sharing those of loadedjci.
     ''' </summary>
     Protected Sub New(ByVal loadedjci As JpegCameraInfos)
-        Dim Now As TimeSpan = System.DateTime.Now.TimeOfDay
+        Dim currentnow As TimeSpan = System.DateTime.Now.TimeOfDay
         _CameraName = loadedjci.CameraName
-        _CameraId = Now.JpegCameraId()
+        _CameraId = currentnow.JpegCameraId()
         _CameraType = loadedjci.CameraType
         _DeviceName = loadedjci.DeviceName
         _DeviceId = loadedjci.DeviceId
