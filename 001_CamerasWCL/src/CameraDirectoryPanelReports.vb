@@ -76,8 +76,7 @@ Public Class CameraDirectoryPanelReports
         Me.UseWaitCursor = True
 		Me.SuspendLayout()
 		Try
-			Dim DRD As DialogResult = FBD.ShowDialog
-			If DRD = Windows.Forms.DialogResult.OK Then
+			If FBD.ShowDialog = Windows.Forms.DialogResult.OK Then
 				HeaderTSB_ExportTo.Enabled = False
 				' The copy keeps the source file name and overwrites any file of that name already in
 				' the chosen folder. A failure (no such file yet, a locked target) is shown.

@@ -114,9 +114,7 @@ Public Class CameraDirectoryPanelVideos
     Private Sub HeaderTSB_ExportVideo_Click(sender As System.Object, e As System.EventArgs) Handles HeaderTSB_ExportVideo.Click
 
         If Not String.IsNullOrWhiteSpace(_CurrentVideoPath) Then
-            Dim res As System.Windows.Forms.DialogResult
-            res = FBD.ShowDialog()
-            If (res = DialogResult.OK) Then
+            If (FBD.ShowDialog() = DialogResult.OK) Then
                 HeaderTSB_ExportVideo.Enabled = False
                 ' The copy keeps the original file name and runs on the UI thread, with the button
                 ' disabled until it returns; a failure (a file of that name there, too) is shown.

@@ -116,8 +116,7 @@ Public Class CameraInfosPanelConnection
     ''' </summary>
     Private Function GetKTB_RT() As Integer
         Dim index As Integer = KTB_RT.Text.IndexOf(" "c)
-        Dim res As String = KTB_RT.Text.Substring(0, index)
-        Return CInt(res)
+        Return CInt(KTB_RT.Text.Substring(0, index))
     End Function
     Private Sub KTB_RT_Left_Click(sender As Object, e As EventArgs) Handles KTB_RT_Left.Click
         Dim res As Integer = GetKTB_RT()

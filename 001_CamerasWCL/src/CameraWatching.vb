@@ -364,7 +364,7 @@ Public Class CameraWatching : Implements IDisposable
         ' AForge reuses the source bitmap after this handler returns, so a copy is queued for
         ' the worker thread to process later.
         SyncLock Me._FramesQueue
-            Me._FramesQueue.Enqueue(DirectCast(Image.Clone(eventArgs.Frame), Bitmap))
+            Me._FramesQueue.Enqueue(Image.Clone(eventArgs.Frame))
         End SyncLock
 
         ' While motion lasts, every incoming frame saves a snapshot when the reaction includes

@@ -64,8 +64,7 @@ Public Module Extensions
     ''' <param name="ts">The time to convert to short time</param>
     ''' <returns>The short time (H:m:s)</returns>
     <Runtime.CompilerServices.Extension> Public Function Exact(ts As TimeSpan) As TimeSpan
-        Dim res = New TimeSpan(ts.Hours, ts.Minutes, ts.Seconds)
-        Return res
+        Return New TimeSpan(ts.Hours, ts.Minutes, ts.Seconds)
     End Function
 
     ''' <summary>
@@ -211,8 +210,7 @@ Public Module Extensions
     ''' <param name="filepath">The path of the file for which the size has to be returned</param>
     ''' <returns>The size of the file</returns>
     <Runtime.CompilerServices.Extension> Public Function FileSize(ByVal filepath As String) As Long
-        Dim thisfileinfo As New FileInfo(filepath)
-        Return thisfileinfo.Length
+        Return New FileInfo(filepath).Length
     End Function
 #End Region
 
@@ -323,9 +321,7 @@ Public Module Extensions
         ws = myss.Substring(0, iop)
         hs = myss.Substring(iop + 1)
 
-        Dim result As New Size(Integer.Parse(ws), Integer.Parse(hs))
-
-        Return result
+        Return New Size(Integer.Parse(ws), Integer.Parse(hs))
     End Function
 
     ''' <summary>

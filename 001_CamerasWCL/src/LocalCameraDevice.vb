@@ -128,9 +128,7 @@ Public Class LocalCameraDevice
     ''' </summary>
     Public Sub Start(framesize As Size) Implements ICameraDevice.Start
         If IsRunning = False Then
-            Dim frsize As Size
-            frsize = NearestAllowedSizeTo(framesize)
-            _VideoSource.DesiredFrameSize = frsize
+            _VideoSource.DesiredFrameSize = NearestAllowedSizeTo(framesize)
             Start()
         End If
     End Sub
@@ -159,9 +157,7 @@ Public Class LocalCameraDevice
     End Sub
     Public Sub Restart(framesize As Size) Implements ICameraDevice.Restart
         If IsRunning Then
-            Dim frsize As Size
-            frsize = NearestAllowedSizeTo(framesize)
-            _VideoSource.DesiredFrameSize = frsize
+            _VideoSource.DesiredFrameSize = NearestAllowedSizeTo(framesize)
             Restart()
         End If
     End Sub

@@ -71,8 +71,6 @@ Public Class LocalCameraInfos
     ''' Unlike the copy constructor, this keeps the stored CameraId.
     ''' </summary>
     Protected Sub New(info As SerializationInfo, context As StreamingContext)
-        Dim curtime As TimeSpan
-        curtime = Now.TimeOfDay
         If info Is Nothing Then
             Throw New ArgumentNullException("info", "Null Serialization Info")
         End If

@@ -12,14 +12,10 @@ Public Module WebCamerasUtilities
     ''' <param name="url">The Url For Camera to check</param>
     ''' <returns>The base camera Url with no parameters (the part before the Parameters)</returns>
     Public Function WebCamUrlWithoutParameters(ByVal url As String) As String
-        Dim res As String = ""
-
         Dim iParam As Integer = url.IndexOf("?")
         If iParam < 0 Then Return url
 
-        res = url.Remove(iParam)
-
-        Return res
+        Return url.Remove(iParam)
     End Function
 
     ''' <summary>

@@ -96,9 +96,7 @@ Public Class CamcopForm
     Private Sub CHP_CameraLoadRequested(sender As Object, e As CameraLoadRequestedEventArgs) Handles CHP.CameraLoadRequested
 
         'on donne ces infos à la camera
-        Dim CInfos As ICameraInfos = e.CameraInfos
-
-        _Camera = New Camera(CInfos)
+        _Camera = New Camera(e.CameraInfos)
         CP.SelectedCamera = _Camera
         SelectPage(CP)
 

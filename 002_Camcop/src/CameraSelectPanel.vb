@@ -23,11 +23,11 @@ Public Class CameraSelectPanel
             LCIP.Visible = True
             WCIP.Visible = False
         ElseIf TypeOf (e.SelectedCameraInfos) Is JpegCameraInfos Then
-            WCIP.Infos = CType(e.SelectedCameraInfos, JpegCameraInfos)
+            WCIP.Infos = e.SelectedCameraInfos
             LCIP.Visible = False
             WCIP.Visible = True
         ElseIf TypeOf (e.SelectedCameraInfos) Is MjpegCameraInfos Then
-            WCIP.Infos = CType(e.SelectedCameraInfos, MjpegCameraInfos)
+            WCIP.Infos = e.SelectedCameraInfos
             LCIP.Visible = False
             WCIP.Visible = True
         End If
