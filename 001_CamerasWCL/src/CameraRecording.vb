@@ -35,7 +35,7 @@ Public Class CameraRecording
 
 #Region "Constructor"
 
-    Sub new(ByVal device As ICameraDevice, ByVal dir As CameraDirectory)
+    Sub New(ByVal device As ICameraDevice, ByVal dir As CameraDirectory)
         _CamDevice = device
         _VideoSource = _CamDevice.VideoSource
         _Directory = dir

@@ -60,8 +60,8 @@ Public Class CameraToolsPanel
                 MenuTSB_StopRecord.Enabled = RecordingEnabled
                 MenuTSB_CancelRecord.Enabled = RecordingEnabled
                 ' The labels show zero until the next CameraSecondWorking tick fills them in.
-                MenuTSL_FrameRate.Text() = 0R.FPSString(2)
-                MenuTSL_FrameSize.Text() = New Size(0, 0).FrameSizeString
+                MenuTSL_FrameRate.Text = 0R.FPSString(2)
+                MenuTSL_FrameSize.Text = New Size(0, 0).FrameSizeString
                 MenuTSL_CameraTime.Text = TimeSpan.Zero.ToShortText
             Else
                 ' The click handlers use _SelectedCamera without a null check. Disabling the
@@ -237,8 +237,8 @@ Public Class CameraToolsPanel
 
     Private Sub _SelectedCamera_CameraSecondWorking(sender As Object, e As EventArgs) Handles _SelectedCamera.CameraSecondWorking
         ' Runs once per second. The rate is shown with two decimals.
-        MenuTSL_FrameRate.Text() = _SelectedCamera.Device.FPS.FPSString(2)
-        MenuTSL_FrameSize.Text() = _SelectedCamera.Device.CurrentFrameSize.FrameSizeString
+        MenuTSL_FrameRate.Text = _SelectedCamera.Device.FPS.FPSString(2)
+        MenuTSL_FrameSize.Text = _SelectedCamera.Device.CurrentFrameSize.FrameSizeString
         ' This shows the local clock time, not a time read from the camera.
         MenuTSL_CameraTime.Text = Now.TimeOfDay.ToShortText
     End Sub

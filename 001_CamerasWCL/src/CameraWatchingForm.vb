@@ -129,12 +129,12 @@ Public Class CameraWatchingForm
     Private Sub KCB_Scene_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles KCB_Scene.SelectedIndexChanged
         KNUD_FramesUpdates.Value = _SelectedCamera.Watching.MotionFramesUpdate
         KNUD_TimeUpdate.Value = _SelectedCamera.Watching.MotionTimeUpdate
-        If KCB_Scene.SelectedIndex = 0 Then
+        If KCB_Scene.SelectedIndex = CameraMotionSceneType.StaticDetection Then
             KRB_FramesUpdates.Enabled = False
             KRB_TimeUpdate.Enabled = False
             KNUD_FramesUpdates.Enabled = False
             KNUD_TimeUpdate.Enabled = False
-        ElseIf KCB_Scene.SelectedIndex = 1 Then
+        ElseIf KCB_Scene.SelectedIndex = CameraMotionSceneType.DynamicDetection Then
             KRB_FramesUpdates.Enabled = True
             KRB_TimeUpdate.Enabled = True
             ' A stored time of 0 means frame-based updating, the same value GetParameters writes
