@@ -184,8 +184,8 @@ Public Class CameraListPanel
         _Filling = False
         ' The camera after the removed one, or the one before when the last was removed.
         SelectCamera(i)
-        ' Disposed once the settings panels show another camera or none. CameraSelectPanel keeps
-        ' it after the list empties, and the home page does not load a disposed camera.
+        ' Disposed once the settings panels show another camera or none. CameraSelectPanel lets
+        ' it go once the list empties, and the home page does not load a disposed camera.
         CType(ci, IDisposable).Dispose()
     End Sub
 
