@@ -260,12 +260,12 @@ Public Class CameraWatching : Implements IDisposable
             'Settings Detector
             Me.SetDetection()
 
-            ' The queue must exist before RunWorkerAsync, because DoWork reads it at once;
-            ' RunWorkerCompleted sets it back to Nothing. A worker still ending an earlier run is
-            ' left to end alone, with its own queue, and a new one runs this one.
+            ' Each run gets its own queue, handed to its DoWork, which may begin only after a quick
+            ' Stop and Start; the end of the run sets it back to Nothing. A worker still ending an
+            ' earlier run is left to end alone, with its own queue, and a new one runs this one.
             If Me._BackWorker.IsBusy Then Me._BackWorker = New BackgroundWorker With {.WorkerSupportsCancellation = True}
             Me._FramesQueue = New Queue(Of Bitmap)()
-            Me._BackWorker.RunWorkerAsync()
+            Me._BackWorker.RunWorkerAsync(Me._FramesQueue)
             AddHandler Me._VideoSource.NewFrame, AddressOf _VideoSource_NewFrame
             Me._IsRunning = True
             Me._IsWaiting = False
@@ -382,7 +382,7 @@ Public Class CameraWatching : Implements IDisposable
     ''' </summary>
     Private Sub _BackWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles _BackWorker.DoWork
         Dim worker As BackgroundWorker = DirectCast(sender, BackgroundWorker)
-        Dim frames As Queue(Of Bitmap) = Me._FramesQueue
+        Dim frames As Queue(Of Bitmap) = DirectCast(e.Argument, Queue(Of Bitmap))
         While (Not worker.CancellationPending)
             If (frames.Count > 0) Then
                 Dim frame As Bitmap
@@ -407,20 +407,27 @@ Public Class CameraWatching : Implements IDisposable
                 End If
             End If
         End While
+        ' Handed on, so the end of this run clears its own queue and not a later run's.
+        e.Result = frames
     End Sub
 
 
     ''' <summary>
-    ''' Runs after cancellation; a later Start builds a fresh queue.
+    ''' Runs after cancellation, on the queue of the run that ended. The worker is no longer busy
+    ''' by then, so a Start may already have built a fresh queue; that one is left alone.
     ''' </summary>
     Private Sub _BackWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackWorker.RunWorkerCompleted
-        SyncLock Me._FramesQueue
-            For Each frame As Bitmap In Me._FramesQueue
+        ' No queue is handed on by a run that failed (its result would throw), nor by one whose
+        ' worker was replaced before its DoWork began.
+        Dim frames As Queue(Of Bitmap) = If(e.Error Is Nothing, DirectCast(e.Result, Queue(Of Bitmap)), Nothing)
+        If frames Is Nothing Then Return
+        SyncLock frames
+            For Each frame As Bitmap In frames
                 frame.Dispose()
             Next
-            Me._FramesQueue.Clear()
+            frames.Clear()
         End SyncLock
-        Me._FramesQueue = Nothing
+        Threading.Interlocked.CompareExchange(Me._FramesQueue, Nothing, frames)
     End Sub
 
 

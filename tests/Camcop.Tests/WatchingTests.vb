@@ -265,6 +265,15 @@ Public Class WatchingRulesTests
 
     <Fact> Public Sub StartRightAfterStopWatchesAgain()
         WithWatchedCamera(Sub(cam, srv, log)
+                              ' Many quick runs, so one run's end meets the next run's start.
+                              For i = 1 To 20
+                                  cam.Watching.Start()
+                                  cam.Watching.Stop()
+                                  cam.Watching.Start()
+                                  Thread.Sleep(50)
+                                  Assert.True(cam.Watching.IsRunning, "stopped in run " & i & ": " & String.Join(",", log.Names()))
+                                  cam.Watching.Stop()
+                              Next
                               cam.Watching.Start()
                               cam.Watching.Stop()
                               cam.Watching.Start()
